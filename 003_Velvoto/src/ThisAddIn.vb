@@ -1,0 +1,15 @@
+Imports System.Data.OleDb
+Imports System.Windows.Forms
+
+''' <summary>
+''' Startup and shutdown handlers do nothing, and no Word events are hooked here.
+''' </summary>
+Public NotInheritable Class ThisAddIn
+
+    Private Sub ThisAddIn_Startup(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Startup
+    End Sub
+
+    Private Sub ThisAddIn_Shutdown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shutdown
+    End Sub
+
+End Class
