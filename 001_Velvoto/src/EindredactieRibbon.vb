@@ -7,7 +7,9 @@ Partial Public Class EindredactieRibbon
 
     'Programmadirectory bepalen op x86 en x64
     Dim programmafolder As String
-    Dim instellingenfolderpad As String
+    Friend Shared instellingenfolderpad As String
+    Private opzoeking As WebOpzoeking
+    Private conv As Conversie
 
     Private Sub EindredactieRibbon_Load(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonUIEventArgs) Handles MyBase.Load
         ' The x86 Program Files folder is tried first. Only when the install folder is missing
@@ -303,6 +305,10 @@ Partial Public Class EindredactieRibbon
 
     Private Sub EindredactieVoltooienButton_Click(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles EindredactieVoltooienButton.Click
         Eindredactie.Afsluiten()
+    End Sub
+
+    Private Sub HandleidingButton_Click(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles HandleidingButton.Click
+        OpzoekingUitvoeren(My.Resources.HandleidingUrlString)
     End Sub
 
     Private Sub RedactieGroup_DialogLauncherClick(ByVal sender As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles RedactieGroup.DialogLauncherClick
