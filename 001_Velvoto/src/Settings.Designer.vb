@@ -166,6 +166,31 @@ Partial Public NotInheritable Class MySettings
             Me("TaalcorrectieTekensPerMinuut") = value
         End Set
     End Property
+
+    <Global.System.Configuration.UserScopedSettingAttribute(), _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+     Global.System.Configuration.DefaultSettingValueAttribute("Chirojeugd-Vlaanderen vzw\Chiroredactie voor MS Word\AppData")> _
+    Public Property Verbeteringsinstellingenpad() As String
+        Get
+            Return CType(Me("Verbeteringsinstellingenpad"), String)
+        End Get
+        Set(ByVal value As String)
+            Me("Verbeteringsinstellingenpad") = value
+        End Set
+    End Property
+
+    <Global.System.Configuration.UserScopedSettingAttribute(), _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+     Global.System.Configuration.DefaultSettingValueAttribute("http://localhost:8080/Schandpaal/WebService.asmx"), _
+     Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.WebServiceUrl)> _
+    Public Property Allatix_voor_Word_Schandpaal_WebService() As String
+        Get
+            Return CType(Me("Allatix_voor_Word_Schandpaal_WebService"), String)
+        End Get
+        Set(ByVal value As String)
+            Me("Allatix_voor_Word_Schandpaal_WebService") = value
+        End Set
+    End Property
 End Class
 
 Namespace My

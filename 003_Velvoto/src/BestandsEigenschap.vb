@@ -55,4 +55,11 @@ Module BestandsEigenschap
         CstProp.Add(NaamParam, False, MsoDocProperties.msoPropertyTypeDate, DatumParam)
     End Sub
 
+    Sub CustomPropertyToevoegen(ByVal NaamParam As String, ByVal WaardeParam As String)
+        doc = Globals.ThisAddIn.Application.ActiveDocument
+
+        Dim CstProp As DocumentProperties = doc.CustomDocumentProperties
+        CstProp.Add(NaamParam, False, MsoDocProperties.msoPropertyTypeString, WaardeParam)
+    End Sub
+
 End Module

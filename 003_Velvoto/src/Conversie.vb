@@ -101,7 +101,12 @@ Public Class Conversie
         selectie.Text = Replace(selectie.Text, ".", " ")
     End Sub
 
-    Public Sub KaderVerwijderen()
+    Public Sub KaderVerwijderen(Optional ByVal SeparatorParam As Word.WdTableFieldSeparator = Word.WdTableFieldSeparator.wdSeparateByParagraphs)
+        ' Only the first table in the selection is converted to text.
+        If selectie.Tables.Count > 0 Then
+            selectie.Tables(1).ConvertToText(SeparatorParam)
+        End If
+
         With selectie
             .Borders(Word.WdBorderType.wdBorderTop).LineStyle = _
                 Word.WdLineStyle.wdLineStyleNone

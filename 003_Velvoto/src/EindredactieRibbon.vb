@@ -310,6 +310,16 @@ Public Class EindredactieRibbon
             MessageBox.Show(ex.Message, My.Resources.Resources.FoutString, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         End Try
     End Sub
+
+    Private Sub PlatteTabelTabsButton_Click(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles PlatteTabelTabsButton.Click
+        conv = New Conversie
+        conv.KaderVerwijderen(Word.WdTableFieldSeparator.wdSeparateByTabs)
+    End Sub
+
+    Private Sub PlatteTabelAlineaButton_Click(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles PlatteTabelAlineaButton.Click
+        conv = New Conversie
+        conv.KaderVerwijderen(Word.WdTableFieldSeparator.wdSeparateByParagraphs)
+    End Sub
 #End Region
 
 
@@ -352,6 +362,19 @@ Public Class EindredactieRibbon
         Catch ex As Exception
             Foutlogger.Loggen(ex)
             MessageBox.Show(ex.Message.ToString)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Adds the dictionary file from the folder of the settings file to Word's custom
+    ''' dictionaries. A failure is logged and shown.
+    ''' </summary>
+    Private Sub WoordenboekImporteren(ByVal BestandsnaamParam As String)
+        Try
+            Globals.ThisAddIn.Application.CustomDictionaries.Add(IO.Path.Combine(IO.Path.GetDirectoryName(My.Settings.Verbeteringsinstellingenpad), BestandsnaamParam))
+        Catch ex As Exception
+            Foutlogger.Loggen(ex)
+            MessageBox.Show(My.Resources.Resources.WoordenboekImporterenMisluktString, My.Resources.Resources.FoutString, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 

@@ -39,7 +39,7 @@ Namespace Schandpaal
             MyBase.New
             ' This assignment goes through the shadowed Url setter, so the credential rule below
             ' already applies to it.
-            Me.Url = My.MySettings.Default.Allatix_voor_Word_Schandpaal_WebService
+            Me.Url = Global.Velvoto.MySettings.Default.Allatix_voor_Word_Schandpaal_WebService
             ' A localhost address on port 1024 or higher gets the Windows logon credentials
             ' automatically. The flag stays False so that a later move to a remote address can
             ' withdraw them.
