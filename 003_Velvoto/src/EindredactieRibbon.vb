@@ -366,12 +366,12 @@ Public Class EindredactieRibbon
     End Sub
 
     ''' <summary>
-    ''' Adds the dictionary file from the folder of the settings file to Word's custom
+    ''' Adds the dictionary file from the settings folder (Verbeteringsinstellingenpad) to Word's custom
     ''' dictionaries. A failure is logged and shown.
     ''' </summary>
     Private Sub WoordenboekImporteren(ByVal BestandsnaamParam As String)
         Try
-            Globals.ThisAddIn.Application.CustomDictionaries.Add(IO.Path.Combine(IO.Path.GetDirectoryName(My.Settings.Verbeteringsinstellingenpad), BestandsnaamParam))
+            Globals.ThisAddIn.Application.CustomDictionaries.Add(IO.Path.Combine(My.Settings.Verbeteringsinstellingenpad, BestandsnaamParam))
         Catch ex As Exception
             Foutlogger.Loggen(ex)
             MessageBox.Show(My.Resources.Resources.WoordenboekImporterenMisluktString, My.Resources.Resources.FoutString, MessageBoxButtons.OK, MessageBoxIcon.Error)

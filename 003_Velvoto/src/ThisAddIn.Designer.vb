@@ -87,4 +87,8 @@ Partial Public Class ThisAddIn
         Me.CustomTaskPanes.Dispose()
         MyBase.OnShutdown()
     End Sub
+
+    Protected Overrides Function CreateRibbonObjects() As Microsoft.Office.Tools.Ribbon.OfficeRibbon()
+        Return New Microsoft.Office.Tools.Ribbon.OfficeRibbon() {New EindredactieRibbon()}
+    End Function
 End Class

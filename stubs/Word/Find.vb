@@ -8,6 +8,8 @@ Namespace Microsoft.Office.Interop.Word
     Public Class FindFont
         Private mSup, mSub As Boolean?
         Private mColor As Integer?
+        Private mSize As Single?
+        Private mName As String
 
         Public Property Superscript As Integer
             Get
@@ -36,26 +38,47 @@ Namespace Microsoft.Office.Interop.Word
             End Set
         End Property
 
+        Public Property Name As String
+            Get
+                Return If(mName, "")
+            End Get
+            Set(value As String)
+                mName = value
+            End Set
+        End Property
+
+        Public Property Size As Single
+            Get
+                Return If(mSize.HasValue, mSize.Value, 9999999)
+            End Get
+            Set(value As Single)
+                mSize = value
+            End Set
+        End Property
+
         Friend Sub Clear()
-            mSup = Nothing : mSub = Nothing : mColor = Nothing
+            mSup = Nothing : mSub = Nothing : mColor = Nothing : mSize = Nothing : mName = Nothing
         End Sub
 
         Friend ReadOnly Property IsSet As Boolean
             Get
-                Return mSup.HasValue OrElse mSub.HasValue OrElse mColor.HasValue
+                Return mSup.HasValue OrElse mSub.HasValue OrElse mColor.HasValue OrElse mSize.HasValue OrElse mName IsNot Nothing
             End Get
         End Property
 
         Friend Function Fits(f As CharFormat) As Boolean
             Return (Not mSup.HasValue OrElse f.Superscript = mSup.Value) AndAlso
                    (Not mSub.HasValue OrElse f.Subscript = mSub.Value) AndAlso
-                   (Not mColor.HasValue OrElse f.Color = mColor.Value)
+                   (Not mColor.HasValue OrElse f.Color = mColor.Value) AndAlso
+                   (Not mSize.HasValue OrElse f.Size = mSize.Value) AndAlso (mName Is Nothing OrElse f.Name = mName)
         End Function
 
         Friend Sub Apply(f As CharFormat)
             If mSup.HasValue Then f.Superscript = mSup.Value : If mSup.Value Then f.Subscript = False
             If mSub.HasValue Then f.Subscript = mSub.Value : If mSub.Value Then f.Superscript = False
             If mColor.HasValue Then f.Color = mColor.Value
+            If mSize.HasValue Then f.Size = mSize.Value
+            If mName IsNot Nothing Then f.Name = mName
         End Sub
     End Class
 

@@ -169,6 +169,12 @@ Namespace My.Resources
             End Get
         End Property
         
+        Friend ReadOnly Property FinaliserenMisluktString() As String
+            Get
+                Return ResourceManager.GetString("FinaliserenMisluktString", resourceCulture)
+            End Get
+        End Property
+        
         Friend ReadOnly Property FotoTrekkenUitlegString() As String
             Get
                 Return ResourceManager.GetString("FotoTrekkenUitlegString", resourceCulture)
