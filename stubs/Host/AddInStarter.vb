@@ -8,6 +8,8 @@ Public Class AddInStarter
     Public ReadOnly Property AddIn As AddInBase
     Public ReadOnly Property Application As Microsoft.Office.Interop.Word.Application
     Public ReadOnly Property Ribbons As New List(Of RibbonBase)
+    ' Exceptions from the ribbons' Load: Office reports them and goes on.
+    Public ReadOnly Property LoadErrors As New List(Of Exception)
 
     ' Creates Velvoto.ThisAddIn (VSTO 4: with the factory; VSTO 3: without), starts it, then loads its ribbons.
     Public Shared Function Start(ByVal addIn As Assembly, ByVal app As Microsoft.Office.Interop.Word.Application) As AddInStarter
@@ -16,6 +18,13 @@ Public Class AddInStarter
 
     Private Sub New(ByVal addInAssembly As Assembly, ByVal app As Microsoft.Office.Interop.Word.Application)
         Application = app
+        ' As VSTO does, the add-in's folder serves the assemblies it brings along.
+        Dim folder = IO.Path.GetDirectoryName(addInAssembly.Location)
+        AddHandler AppDomain.CurrentDomain.AssemblyResolve,
+            Function(sender, e)
+                Dim file = IO.Path.Combine(folder, New AssemblyName(e.Name).Name & ".dll")
+                Return If(IO.File.Exists(file), Assembly.LoadFrom(file), Nothing)
+            End Function
         Dim context As New HostContext(app)
         Dim type = addInAssembly.GetType("Velvoto.ThisAddIn", True)
         If type.GetConstructor({GetType(Microsoft.Office.Tools.Word.ApplicationFactory), GetType(IServiceProvider)}) IsNot Nothing Then
@@ -31,7 +40,11 @@ Public Class AddInStarter
         If manager IsNot Nothing Then Ribbons.AddRange(manager.Ribbons.OfType(Of RibbonBase)())
         entry.FinishInitialization()
         For Each r As RibbonBase In Ribbons
-            r.PerformLoad()
+            Try
+                r.PerformLoad()
+            Catch ex As Exception
+                LoadErrors.Add(ex)
+            End Try
         Next
     End Sub
 

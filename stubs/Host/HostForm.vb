@@ -55,6 +55,9 @@ Public Class HostForm
         AddHandler Activated, Sub() Verversen()
         AddHandler FormClosed, Sub() starter.Shutdown()
         Verversen()
+        For Each fout In starter.LoadErrors
+            AddHandler Shown, Sub() MessageBox.Show(fout.ToString(), "Fout bij het laden van het lint", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Next
     End Sub
 
     Private Sub Knop_Click(ByVal sender As Object, ByVal e As EventArgs)
