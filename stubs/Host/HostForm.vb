@@ -54,7 +54,7 @@ Public Class HostForm
         AddHandler tekst.SelectionChanged, AddressOf SelectieNaarWord
         AddHandler Activated, Sub() Verversen()
         AddHandler FormClosed, Sub() starter.Shutdown()
-        Verversen()
+        AddHandler Shown, Sub() Verversen()
         For Each fout In starter.LoadErrors
             AddHandler Shown, Sub() MessageBox.Show(fout.ToString(), "Fout bij het laden van het lint", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Next
@@ -98,8 +98,12 @@ Public Class HostForm
             End If
             Text = "Word-stand-in - " & doc.FullName
             DocumentTonen(doc)
-            opmerkingen.Lines = (From c In CType(doc.Comments, IEnumerable).Cast(Of Object)() Select "«" & c.Scope.Text & "»  " & c.Range.Text).ToArray()
             Dim regels As New List(Of String)
+            For Each c As Microsoft.Office.Interop.Word.Comment In doc.Comments
+                regels.Add("«" & c.Scope.Text & "»  " & c.Range.Text)
+            Next
+            opmerkingen.Lines = regels.ToArray()
+            regels.Clear()
             For Each naam In {"Title", "Subject", "Author", "Keywords", "Comments"}
                 regels.Add(naam & ": " & CStr(doc.BuiltInDocumentProperties(naam).Value))
             Next

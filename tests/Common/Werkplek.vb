@@ -93,4 +93,16 @@ Public Module Werkplek
         Return c.Controls.Cast(Of Control)().SelectMany(Function(k) {k}.Concat(Alle(k)))
     End Function
 
+    ''' <summary>
+    ''' The URL the last lookup handed to Process.Start: the Url of the ribbon's WebOpzoeking.
+    ''' (Mono 6.8 cannot hand a URL to xdg-open, so the add-in then shows its "no connection"
+    ''' message, which the test answers.)
+    ''' </summary>
+    Public Function OpgezochteUrl() As String
+        Const flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic
+        Dim ribbon As Object = AddIn().Ribbons(0)
+        Dim opzoeking = ribbon.GetType().GetField("opzoeking", flags).GetValue(ribbon)
+        Return CStr(opzoeking.GetType().GetProperty("Url", flags).GetValue(opzoeking))
+    End Function
+
 End Module
