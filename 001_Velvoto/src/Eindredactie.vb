@@ -675,10 +675,11 @@ volgende:
         selectie = Globals.ThisAddIn.Application.Selection
         'Eerst de opmaakinstellingen resetten.
         verv.OpmaakVervangingResetten()
-        ' Only the text, whole-word and case options are set here; every other Find option comes
-        ' from the reset call above.
+        ' Only the text, whole-word, case and wrap options are set here; every other Find option
+        ' comes from the reset call above.
         With selectie.Find
             .Text = ZoektermParam
+            .Wrap = Word.WdFindWrap.wdFindStop
             .MatchWholeWord = MetWoordgrens
             .MatchCase = MetHoofdletters
         End With
@@ -730,6 +731,7 @@ volgende:
             .Text = TriggerwoordParam
             ' Whole-word matching keeps "ook" from matching inside longer words such as "kookt".
             .MatchWholeWord = True 'Voor de speciale dubbele Ook
+            .Wrap = Word.WdFindWrap.wdFindStop
         End With
         selectie.Find.Execute()
 

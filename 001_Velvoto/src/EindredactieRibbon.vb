@@ -325,10 +325,7 @@ Partial Public Class EindredactieRibbon
         If InstellingenVervanging.ShowDialog() = DialogResult.OK Then
             Zoekwnw = InstellingenVervanging.ZoekwoordTextBox.Text
             Vervwnw = InstellingenVervanging.VervangwoordTextBox.Text
-
-            If InstellingenVervanging.BevestigingCheckBox.Checked = False Then
-                vusel.Vervangen(Zoekwnw, Vervwnw, False)
-            End If
+            ' The dialog's Start button has already replaced (honouring its case and confirm options).
         End If
 
         If Not InstellingenVervanging Is Nothing Then

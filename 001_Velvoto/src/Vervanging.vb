@@ -45,6 +45,7 @@ Public Class Vervanging
             .Replacement.Text = NieuwWoordParam
             .MatchCase = IsHoofdlettergevoeligParam
             .MatchWildcards = False
+            .Wrap = Word.WdFindWrap.wdFindStop
             ' Execute without Replace only selects the first match. The replacement text is
             ' not applied by Word; the loop below writes each match by hand to keep its case.
             .Execute()
@@ -77,8 +78,7 @@ Public Class Vervanging
 
             'Ga zoeken naar al de volgende voorkomens
             With selectie.Find
-                ' Wrap is not set in this method, so it keeps whatever value the Find object
-                ' last had. The reset does not change it.
+                ' Wrap is wdFindStop (set above), so the search ends at the end of the document.
                 .Execute()
             End With
 

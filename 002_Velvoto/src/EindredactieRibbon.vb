@@ -840,13 +840,11 @@ Partial Public Class EindredactieRibbon
         Dim locVervanging As Vervanging
         locInstellingenVervangingDialoog = New InstellingenVervangingVenster
         locVervanging = New Vervanging
-        ' The text boxes and the check box are read only after OK. Cancel performs no replacement.
+        ' The text boxes are read only after OK. Cancel performs no replacement.
         If locInstellingenVervangingDialoog.ShowDialog = Windows.Forms.DialogResult.OK Then
             locZoekString = locInstellingenVervangingDialoog.ZoekwoordTextBox.Text
             locVervangString = locInstellingenVervangingDialoog.VervangwoordTextBox.Text
-            If Not locInstellingenVervangingDialoog.BevestigingCheckBox.Checked Then
-                locVervanging.Vervangen(locZoekString, locVervangString, False)
-            End If
+            ' The dialog's Start button has already replaced (honouring its case and confirm options).
         End If
         ' Closed on every path, including Cancel and the case where no replacement ran.
         If Not locInstellingenVervangingDialoog Is Nothing Then

@@ -444,6 +444,7 @@ Module Eindredactie
 
         With selectie.Find
             .Text = ZoektermParam
+            .Wrap = Word.WdFindWrap.wdFindStop
             .Execute()
         End With
         While selectie.Find.Found
@@ -486,6 +487,7 @@ Module Eindredactie
             .Text = TriggerwoordParam
             ' Whole words only, so "foto" does not hit "fotograaf".
             .MatchWholeWord = True
+            .Wrap = Word.WdFindWrap.wdFindStop
             .Execute()
         End With
         While selectie.Find.Found

@@ -248,9 +248,8 @@ Public Class EindredactieRibbon
         If (vervangstringvenster.ShowDialog = DialogResult.OK) Then
             oudewaarde = vervangstringvenster.ZoekwoordTextBox.Text
             nieuwewaarde = vervangstringvenster.VervangwoordTextBox.Text
+            ' The dialog's Start button has already replaced (with its case and confirm options).
             If vervangstringvenster.BevestigingCheckBox.Checked = True Then
-            Else
-                v.Vervangen(oudewaarde, nieuwewaarde, False)
             End If
         End If
         If vervangstringvenster Is Nothing = False Then

@@ -97,6 +97,7 @@ Public Partial Class VervangMetOptiesVenster
         With selectie.Find
             .Text = mZoekterm
             .Forward = True
+            .Wrap = Word.WdFindWrap.wdFindStop
 
             .Execute()
         End With

@@ -69,6 +69,7 @@ Public Class Vervanging
             .Replacement.Text = NieuwWoordParam
             .MatchCase = IsHoofdlettergevoeligParam
             .MatchWildcards = False
+            .Wrap = Word.WdFindWrap.wdFindStop
             .Execute()
         End With
         'Probeer het nu vervangen. Als het te vervangen woord op het einde van een zin staat,

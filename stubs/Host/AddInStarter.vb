@@ -66,7 +66,7 @@ Public Class AddInStarter
         For Each t As RibbonTab In Ribbons.SelectMany(Function(r) r.Tabs)
             If t Is c Then Return t.Visible
             For Each g In t.Groups
-                If g Is c OrElse g.Items.Contains(c) Then Return t.Visible AndAlso g.Visible AndAlso c.Visible
+                If g Is c OrElse g.Items.Contains(TryCast(c, RibbonControl)) Then Return t.Visible AndAlso g.Visible AndAlso c.Visible
             Next
         Next
         Return False

@@ -5,8 +5,8 @@ Public Class HostForm
     Inherits Form
     Private ReadOnly starter As AddInStarter
     Private ReadOnly app As Microsoft.Office.Interop.Word.Application
-    Private ReadOnly lint As New TabControl With {.Dock = DockStyle.Top, .Height = 150}
-    Private ReadOnly tekst As New RichTextBox With {.Dock = DockStyle.Fill, .HideSelection = False, .ReadOnly = True, .BackColor = Color.White, .Font = New Font(FontFamily.GenericSansSerif, 11)}
+    Private ReadOnly lint As New TabControl With {.Dock = DockStyle.Top, .Height = 160}
+    Private ReadOnly tekst As New RichTextBox With {.Dock = DockStyle.Fill, .HideSelection = False, .ReadOnly = True, .BackColor = Color.White, .Font = New Font(FontFamily.GenericMonospace, 10)}
     Private ReadOnly opmerkingen As New TextBox With {.Dock = DockStyle.Fill, .Multiline = True, .ReadOnly = True, .ScrollBars = ScrollBars.Vertical}
     Private ReadOnly eigenschappen As New TextBox With {.Dock = DockStyle.Fill, .Multiline = True, .ReadOnly = True, .ScrollBars = ScrollBars.Vertical}
     Private ReadOnly knoppen As New List(Of ButtonBase)
@@ -22,20 +22,24 @@ Public Class HostForm
             Dim page As New TabPage(tab.Label)
             Dim groepen As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .AutoScroll = True, .WrapContents = False}
             For Each group As RibbonGroup In tab.Groups.Where(Function(g) g.Visible)
-                Dim vak As New GroupBox With {.Text = group.Label, .AutoSize = True, .AutoSizeMode = AutoSizeMode.GrowAndShrink}
-                Dim items As New FlowLayoutPanel With {.FlowDirection = FlowDirection.TopDown, .Location = New Point(3, 16), .AutoSize = True, .AutoSizeMode = AutoSizeMode.GrowAndShrink, .MaximumSize = New Size(0, 96)}
-                For Each c In group.Items
+                ' Office's look: the controls in columns of three.
+                Dim vak As New GroupBox With {.Text = group.Label}
+                Dim x = 6, breedte = 0, rij = 0
+                For Each c In group.Items.Where(Function(i) i.Visible)
                     Dim knop As ButtonBase = If(TypeOf c Is RibbonCheckBox, New CheckBox With {.AutoCheck = False}, New Button With {.FlatStyle = FlatStyle.Flat})
                     knop.Text = c.Label
                     knop.Tag = c
                     knop.AutoSize = True
-                    knop.Margin = New Padding(1)
+                    knop.Location = New Point(x, 18 + rij * 28)
+                    breedte = Math.Max(breedte, knop.GetPreferredSize(Size.Empty).Width)
                     tips.SetToolTip(knop, c.ScreenTip)
                     AddHandler knop.Click, AddressOf Knop_Click
-                    items.Controls.Add(knop)
+                    vak.Controls.Add(knop)
                     knoppen.Add(knop)
+                    rij = (rij + 1) Mod 3
+                    If rij = 0 Then x += breedte + 4 : breedte = 0
                 Next
-                vak.Controls.Add(items)
+                vak.Size = New Size(Math.Max(If(rij = 0, x, x + breedte + 4) + 2, TextRenderer.MeasureText(group.Label, vak.Font).Width + 16), 106)
                 groepen.Controls.Add(vak)
             Next
             page.Controls.Add(groepen)
@@ -54,7 +58,10 @@ Public Class HostForm
         AddHandler tekst.SelectionChanged, AddressOf SelectieNaarWord
         AddHandler Activated, Sub() Verversen()
         AddHandler FormClosed, Sub() starter.Shutdown()
-        AddHandler Shown, Sub() Verversen()
+        AddHandler Shown, Sub()
+                              Verversen()
+                              tekst.Focus()
+                          End Sub
         For Each fout In starter.LoadErrors
             AddHandler Shown, Sub() MessageBox.Show(fout.ToString(), "Fout bij het laden van het lint", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Next
@@ -104,8 +111,8 @@ Public Class HostForm
             Next
             opmerkingen.Lines = regels.ToArray()
             regels.Clear()
-            For Each naam In {"Title", "Subject", "Author", "Keywords", "Comments"}
-                regels.Add(naam & ": " & CStr(doc.BuiltInDocumentProperties(naam).Value))
+            For Each naam In {"Title:Titel", "Subject:Onderwerp", "Author:Auteur", "Keywords:Trefwoorden", "Comments:Opmerkingen"}
+                regels.Add(naam.Split(":"c)(1) & ": " & CStr(doc.BuiltInDocumentProperties(naam.Split(":"c)(0)).Value))
             Next
             For Each p In doc.CustomDocumentProperties
                 regels.Add(p.Name & " (eigen): " & CStr(p.Value))
@@ -116,35 +123,52 @@ Public Class HostForm
         End Try
     End Sub
 
-    ' Text with bold, italic, colour, super- and subscript; hit highlights; Word's selection.
+    ' Text with bold, italic and colour, as RTF; then Word's selection. Mono's RichTextBox paints no
+    ' background and misplaces text of mixed widths: a fixed-width font, superscript in blue, subscript
+    ' in green, hit highlights in orange.
     Private Sub DocumentTonen(ByVal doc As Object)
         Dim inhoud As String = doc.Content.Text
-        tekst.Text = New String(inhoud.Select(Function(ch) If(ch = Chr(13) OrElse ch = Chr(11), Chr(10), If(Char.IsControl(ch) AndAlso ch <> vbTab, "¤"c, ch))).ToArray())
-        Dim basis = tekst.Font
-        Dim begin = 0, vorige As String = Nothing
-        For i = 0 To inhoud.Length
-            Dim opmaak As String = Nothing, f As Object = Nothing
-            If i < inhoud.Length Then
-                f = doc.Characters(i + 1).Font
-                opmaak = String.Join("|", CBool(f.Bold), CBool(f.Italic), CInt(f.Color), CBool(f.Superscript), CBool(f.Subscript))
-            End If
-            If i > 0 AndAlso opmaak <> vorige Then
-                Dim d = vorige.Split("|"c)
-                tekst.Select(begin, i - begin)
-                Dim stijl = If(CBool(d(0)), FontStyle.Bold, FontStyle.Regular) Or If(CBool(d(1)), FontStyle.Italic, FontStyle.Regular)
-                Dim klein = CBool(d(3)) OrElse CBool(d(4))
-                tekst.SelectionFont = New Font(basis.FontFamily, If(klein, basis.Size * 0.7F, basis.Size), stijl)
-                tekst.SelectionCharOffset = If(CBool(d(3)), 4, If(CBool(d(4)), -3, 0))
-                Dim kleur = CInt(d(2))
-                tekst.SelectionColor = If(kleur = Microsoft.Office.Interop.Word.WdColor.wdColorAutomatic, Color.Black, ColorTranslator.FromOle(kleur))
-                begin = i
-            End If
-            vorige = opmaak
-        Next
+        Dim hits As New HashSet(Of Integer)
         For Each hit As Integer() In doc.HitHighlightRanges()
-            tekst.Select(hit(0), hit(1) - hit(0))
-            tekst.SelectionBackColor = Color.Yellow
+            For p = hit(0) To hit(1) - 1
+                hits.Add(p)
+            Next
         Next
+        Dim kleuren As New List(Of Integer) From {&H8CFF, &HFF0000, &H8000}
+        Dim rtf As New System.Text.StringBuilder(), vorige As String = Nothing
+        For i = 0 To inhoud.Length - 1
+            Dim f As Object = doc.Characters(i + 1).Font, kleur = CInt(f.Color)
+            Dim opmaak = If(CBool(f.Bold), "\b", "") & If(CBool(f.Italic), "\i", "")
+            If hits.Contains(i) Then
+                opmaak &= "\cf1"
+            ElseIf CBool(f.Superscript) Then
+                opmaak &= "\cf2"
+            ElseIf CBool(f.Subscript) Then
+                opmaak &= "\cf3"
+            ElseIf kleur <> Microsoft.Office.Interop.Word.WdColor.wdColorAutomatic Then
+                If Not kleuren.Contains(kleur) Then kleuren.Add(kleur)
+                opmaak &= "\cf" & (kleuren.IndexOf(kleur) + 1)
+            End If
+            If opmaak <> vorige Then rtf.Append(If(i = 0, "", "}") & "{\f0" & opmaak & " ")
+            vorige = opmaak
+            Dim ch = inhoud(i)
+            If ch = Chr(13) OrElse ch = Chr(11) Then
+                rtf.Append("\par ")
+            ElseIf ch = vbTab Then
+                rtf.Append("\tab ")
+            ElseIf Char.IsControl(ch) Then
+                rtf.Append("\'a4")
+            ElseIf ch = "\"c OrElse ch = "{"c OrElse ch = "}"c Then
+                rtf.Append("\" & ch)
+            ElseIf AscW(ch) > 127 Then
+                rtf.Append("\u" & AscW(ch) & "?")
+            Else
+                rtf.Append(ch)
+            End If
+        Next
+        If inhoud.Length > 0 Then rtf.Append("}")
+        Dim tabel = String.Concat(kleuren.Select(Function(k) String.Format("\red{0}\green{1}\blue{2};", k And 255, (k >> 8) And 255, (k >> 16) And 255)))
+        tekst.Rtf = "{\rtf1\ansi{\fonttbl{\f0 " & tekst.Font.Name & ";}}{\colortbl;" & tabel & "}\f0\fs20 " & rtf.ToString() & "}"
         Dim start = Math.Min(CInt(app.Selection.Start), tekst.TextLength)
         tekst.Select(start, Math.Max(0, Math.Min(CInt(app.Selection.End), tekst.TextLength) - start))
     End Sub

@@ -59,6 +59,11 @@ Public Module Werkplek
                 For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
                     If gezien.Contains(f) OrElse Not f.Visible OrElse Not f.Modal Then Continue For
                     gezien.Add(f)
+                    ' Answered again when shown anew (a dialog reused per hit is hidden and shown without a tick between).
+                    Dim weg As EventHandler = Sub(o, e)
+                                                  If Not f.Visible Then gezien.Remove(f) : RemoveHandler f.VisibleChanged, weg
+                                              End Sub
+                    AddHandler f.VisibleChanged, weg
                     getoond.Add(Tekst(f))
                     Dim antwoord As Object = If(rij.Count > 0, rij.Dequeue(), DialogResult.Cancel)
                     If TypeOf antwoord Is DialogResult Then
