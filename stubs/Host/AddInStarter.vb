@@ -25,6 +25,14 @@ Public Class AddInStarter
                 Dim file = IO.Path.Combine(folder, New AssemblyName(e.Name).Name & ".dll")
                 Return If(IO.File.Exists(file), Assembly.LoadFrom(file), Nothing)
             End Function
+        ' Mono's settings provider saves a setting that was never read as empty: read them all.
+        Dim settings = addInAssembly.GetType("Velvoto.MySettings")
+        If settings IsNot Nothing Then
+            Dim values = CType(settings.GetProperty("Default").GetValue(Nothing), Configuration.ApplicationSettingsBase)
+            For Each p As Configuration.SettingsProperty In values.Properties
+                Dim value As Object = values(p.Name)
+            Next
+        End If
         Dim context As New HostContext(app)
         Dim type = addInAssembly.GetType("Velvoto.ThisAddIn", True)
         If type.GetConstructor({GetType(Microsoft.Office.Tools.Word.ApplicationFactory), GetType(IServiceProvider)}) IsNot Nothing Then

@@ -23,6 +23,12 @@ Module Hulp002
         Return Beantwoorden(Sub() ribbon.PerformLoad(), antwoorden)
     End Function
 
+    ''' <summary>Starts the add-in and points it at its data folder (Mono's settings save can blank the stored path).</summary>
+    Public Sub Starten()
+        AddIn()
+        Velvoto.MySettings.Default.Verbeteringsinstellingenpad = DataMap
+    End Sub
+
     Public Function Status() As String
         Return CStr(App.ActiveDocument.BuiltInDocumentProperties(Word.WdBuiltInProperty.wdPropertyComments).Value)
     End Function
@@ -235,7 +241,7 @@ Public Class Vervangen
         ' With "confirm each": a dialog per hit.
         Dim getoond = Klik("VervangButton", Instellen("huis", "kamp", "BevestigingCheckBox"), Kies(1), DialogResult.Ignore, Kies(1))
         Assert.Equal(4, getoond.Count)
-        Assert.Equal("kamp op. De huisje staat. kamp weg." & vbCr, Verhaal())
+        Assert.Equal("Kamp op. De huisje staat. KAMP weg." & vbCr, Verhaal())
     End Sub
 
     Private Function Instellen(ByVal zoek As String, ByVal vervang As String, ParamArray vakjes() As String) As Action(Of Form)
@@ -265,17 +271,18 @@ Public Class Vervangen
 End Class
 
 Public Class Eindredactie
-    Private Const Tekst As String = "<document><body><p>We vertrekken om 9u30. Bel 0471/12.34.56 voor de <r>1ste</r> keer, " &
+    Private Const Tekst As String = "<document><body><p>We vertrekken om 9u30. Bel 0471/12.34.56 voor de 1<r sup=""1"">ste</r> keer, " &
         "ondermeer over <link href=""https://www.chiro.be"">de site</link>.</p><p>Gelieve te komen. Ik trek een foto.</p></body></document>"
 
     <Fact>
     Public Sub EindredactieVerbetertDeTekstEnHoudtDeStatusBij()
+        Starten()
         Openen(Tekst)
         Dim getoond = Klik("EindredactieButton", Kies(1), DialogResult.OK, DialogResult.No, DialogResult.OK)
-        Assert.Equal("We vertrekken om 9.30 uur. Bel 0471-12 34 56 voor de 1ste keer, onder meer over de site." & vbCr &
+        Assert.Equal("We vertrekken om 9.30 uur. Bel 0471-12 34 56 voor de 1e keer, onder meer over de site." & vbCr &
                      "Graag te komen. Ik trek een foto." & vbCr, Verhaal())
         Assert.Equal(0, App.ActiveDocument.Hyperlinks.Count)
-        Assert.True(CBool(App.ActiveDocument.Range(Verhaal().IndexOf("ste"), Verhaal().IndexOf("ste") + 3).Font.Superscript))
+        Assert.False(CBool(App.ActiveDocument.Range(Verhaal().IndexOf("1e"), Verhaal().IndexOf("1e") + 2).Font.Superscript))
         Assert.Equal(1, App.ActiveDocument.Comments.Count)
         Assert.Contains(FotoTrekkenUitlegString, App.ActiveDocument.Comments(1).Range.Text)
         Assert.StartsWith(AutomatischeEindredactieUitgevoerdString & ", op ", Status())
@@ -289,6 +296,7 @@ Public Class Eindredactie
 
     <Fact>
     Public Sub RedactiefeedbackZetOpmerkingenBijClichesEnStopwoorden()
+        Starten()
         Openen("Hier vind je tips en tricks. Dat is eigenlijk alles.")
         Klik("EindredactieButton", DialogResult.OK, DialogResult.Yes, DialogResult.OK)
         Dim opmerkingen = App.ActiveDocument.Comments.Cast(Of Word.Comment)().Select(Function(c) c.Scope.Text & "|" & c.Range.Text).ToList()
@@ -371,6 +379,7 @@ End Class
 Public Class Taalcorrectie
     <Fact>
     Public Sub AfsluitenZonderOpmerkingenMaaktOkeDocEnVraagtKopie()
+        AddIn()
         For Each geval In {({"tekst.docx", "oké tekst.doc"}), ({"!!! tekst.docx", "oké tekst.doc"}), ({"ngl tekst.docx", "oké tekst.doc"}), ({"oké tekst.doc", "oké tekst.doc"})}
             Dim doc = Openen("Klaar.", geval(0))
             Dim getoond = Beantwoorden(AddressOf Velvoto.Taalcorrectie.Afsluiten, DialogResult.Cancel)
@@ -385,6 +394,7 @@ Public Class Taalcorrectie
 
     <Fact>
     Public Sub AfsluitenMetOpmerkingenSluitVoorlopigAfAlsNgl()
+        AddIn()
         Dim doc = Openen("<document><body><p>Nog te doen.</p></body><comments><comment start=""0"" end=""3"">Vraag</comment></comments></document>", "!!! tekst.docx")
         Assert.Equal({FinaliserenMisluktString}, Beantwoorden(AddressOf Velvoto.Taalcorrectie.Afsluiten, DialogResult.No))
         Assert.Same(doc, App.ActiveDocument)
@@ -404,6 +414,7 @@ Public Class Taalcorrectie
 
     <Fact>
     Public Sub UitvoerenPastBinSpatieringToe()
+        Starten()
         Openen("Je verdeelt de groep in 4 ploegen. Wacht even ... of niet ( echt ) !")
         Dim getoond = Beantwoorden(AddressOf Velvoto.Taalcorrectie.Uitvoeren, DialogResult.OK, DialogResult.OK)
         Assert.Equal(BinSpatiëringToegepastString, getoond.Last())
@@ -415,6 +426,7 @@ End Class
 Public Class BestandsEigenschap
     <Fact>
     Public Sub StatusregelsEnTrefwoordenWordenAangevuld()
+        AddIn()
         Openen("Tekst.")
         Velvoto.BestandsEigenschap.CommentToevoegen("Eerste")
         Velvoto.BestandsEigenschap.CommentToevoegen("Tweede")

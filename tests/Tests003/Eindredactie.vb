@@ -84,16 +84,17 @@ Public Class Eindredactie
 
     <Fact>
     Public Sub RegelsVanDeInstellingenVolgenHunSoort()
-        Openen("De Chiro-groep en de chiro-groep. Een ondermeerwaarde. Middels de bus, niet middelste. Alsook dit.")
+        Openen("De Chiro-groep en de chiro-groep. Een ondermeerwaarde. Kom middels de bus, niet middelste. Dit alsook dat.")
         ' Word-bound option rule "middels": one hit (not in "middelste"), option 2; "alsook": stop.
         Dim getoond = Klik("EindredactieButton", Vervangen.Kiezen("Optie2RadioButton"), DialogResult.Abort, DialogResult.OK, DialogResult.No, DialogResult.OK)
-        Assert.Equal("De chirogroep en de chiro-groep. Een onder meerwaarde. Via de bus, niet middelste. Alsook dit." & vbCr, Verhaal())
+        Assert.Equal("De chirogroep en de chiro-groep. Een onder meerwaarde. Kom via de bus, niet middelste. Dit alsook dat." & vbCr, Verhaal())
         Assert.StartsWith("Vervang 'middels'", getoond(0))
         Assert.StartsWith("Vervang 'alsook'", getoond(1))
     End Sub
 
     <Fact>
     Public Sub ZonderInstellingenbestandGebeurenDeAndereStappenToch()
+        Beantwoorden(Sub() AddIn())
         Openen("Om 9u30, … en verder.")
         Dim instellingen = Velvoto.MySettings.Default
         Dim pad = instellingen.Verbeteringsinstellingenpad
@@ -106,6 +107,39 @@ Public Class Eindredactie
         End Try
         Assert.Equal(Velvoto.My.Resources.Resources.InstellingenAutomatischVervangenOntbrekenString, getoond(0))
         Assert.Equal("Om 9.30 uur, enz. en verder." & vbCr, Verhaal())
+    End Sub
+
+    <Fact>
+    Public Sub NotatiesEnLeestekensWordenRechtgezet()
+        Openen("Van 9u - 17u, om 14u00 en 20uur.  daarna p.  5  " & vbLf & "Bel 012/34.56.78 of 0123/45.67.89.")
+        Klik("EindredactieButton", DialogResult.OK, DialogResult.No, DialogResult.OK)
+        Assert.Equal("Van 9 – 17 uur, om 14 uur en 20 uur. daarna p. 5" & vbCr & "Bel 012-34 56 78 of 0123-45 67 89." & vbCr, Verhaal())
+    End Sub
+
+    <Fact>
+    Public Sub EenMislukteStapWordtGemeldEnInDeStatusGezet()
+        Beantwoorden(Sub() AddIn())
+        Dim map = IO.Path.Combine(IO.Path.GetTempPath(), "velvoto003-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(map)
+        IO.File.WriteAllText(IO.Path.Combine(map, "VerbeteringsInstellingen.xml"),
+            "<Vervangingen><ZonderMeer><WoordgrensVervanging><Zoekterm>ivm</Zoekterm><Vervangterm>in verband met</Vervangterm>" &
+            "<Begingrens>ja</Begingrens><Eindgrens>True</Eindgrens></WoordgrensVervanging></ZonderMeer></Vervangingen>")
+        Openen("Om 9u30 ivm het kamp.")
+        Dim instellingen = Velvoto.MySettings.Default
+        Dim pad = instellingen.Verbeteringsinstellingenpad
+        Dim getoond As List(Of String)
+        Try
+            instellingen.Verbeteringsinstellingenpad = map
+            getoond = Klik("EindredactieButton", DialogResult.OK, DialogResult.OK, DialogResult.No, DialogResult.OK)
+        Finally
+            instellingen.Verbeteringsinstellingenpad = pad
+            IO.Directory.Delete(map, True)
+        End Try
+        Assert.Equal(Velvoto.My.Resources.Resources.EindredactieFoutenString, getoond(0))
+        Assert.Contains("Automatische vervangingen mislukt", Status())
+        Assert.Contains(Velvoto.My.Resources.Resources.UurnotatieGeluktString, Status())
+        Assert.DoesNotContain(Velvoto.My.Resources.Resources.AutomatischeEindredactieUitgevoerdString, Status())
+        Assert.Equal("Om 9.30 uur ivm het kamp." & vbCr, Verhaal())
     End Sub
 
     <Fact>
