@@ -25,12 +25,13 @@ Public Class AddInStarter
                 Dim file = IO.Path.Combine(folder, New AssemblyName(e.Name).Name & ".dll")
                 Return If(IO.File.Exists(file), Assembly.LoadFrom(file), Nothing)
             End Function
-        ' Mono's settings provider saves a setting that was never read as empty: read them all.
+        ' Mono's settings provider saves a setting that still has its default value as empty: give
+        ' each user setting its own value once, so that a Save writes the value.
         Dim settings = addInAssembly.GetType("Velvoto.MySettings")
         If settings IsNot Nothing Then
             Dim values = CType(settings.GetProperty("Default").GetValue(Nothing), Configuration.ApplicationSettingsBase)
             For Each p As Configuration.SettingsProperty In values.Properties
-                Dim value As Object = values(p.Name)
+                If p.Attributes.ContainsKey(GetType(Configuration.UserScopedSettingAttribute)) Then values(p.Name) = values(p.Name)
             Next
         End If
         Dim context As New HostContext(app)
