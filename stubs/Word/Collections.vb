@@ -23,8 +23,11 @@ Namespace Microsoft.Office.Interop.Word
                 Return r.Doc.R(p(0), p(1))
             End Get
         End Property
+        Protected Overridable Function Element(i As Integer) As Object
+            Return Item(i)
+        End Function
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return Enumerable.Range(1, Count).Select(Function(i) Item(i)).ToList().GetEnumerator()
+            Return Enumerable.Range(1, Count).Select(Function(i) Element(i)).ToList().GetEnumerator()
         End Function
     End Class
     Public Class Words
@@ -47,23 +50,17 @@ Namespace Microsoft.Office.Interop.Word
     End Class
 
     Public Class Paragraphs
-        Implements IEnumerable
-        Private ReadOnly r As Range, l As List(Of Integer())
-        Friend Sub New(rg As Range)
-            r = rg : l = r.Doc.Items(WdUnits.wdParagraph, r.S, r.E)
+        Inherits UnitCollection
+        Friend Sub New(r As Range)
+            MyBase.New(r, WdUnits.wdParagraph)
         End Sub
-        Public ReadOnly Property Count As Integer
+        Default Public Shadows ReadOnly Property Item(Index As Integer) As Paragraph
             Get
-                Return l.Count
+                Return New Paragraph(MyBase.Item(Index))
             End Get
         End Property
-        Default Public ReadOnly Property Item(Index As Integer) As Paragraph
-            Get
-                Return New Paragraph(r.Doc.R(l(Index - 1)(0), l(Index - 1)(1)))
-            End Get
-        End Property
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return Enumerable.Range(1, Count).Select(Function(i) Item(i)).ToList().GetEnumerator()
+        Protected Overrides Function Element(i As Integer) As Object
+            Return Item(i)
         End Function
     End Class
     Public Class Paragraph
