@@ -465,7 +465,9 @@ Public Class Vensters
         Try
             v.TekstComboBox.Text = "Geen Bestaand Lettertype"
             Assert.Contains("ongeldig lettertype", Beantwoorden(Sub() v.UitvoerenButton.PerformClick(), DialogResult.OK).Single())
-            v.TekstComboBox.Text = v.TitelComboBox.Text
+            ' A font the window itself listed (the default setting's font may not be installed).
+            v.TekstComboBox.Text = CStr(v.TekstComboBox.Items(0))
+            v.TitelComboBox.Text = CStr(v.TitelComboBox.Items(0))
             v.TekstgrootteTextBox.Text = "10.5"
             Assert.Contains("geen geldig getal", Beantwoorden(Sub() v.UitvoerenButton.PerformClick(), DialogResult.OK).Single())
             Assert.True(v.Visible)
