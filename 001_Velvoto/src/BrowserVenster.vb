@@ -13,8 +13,7 @@ Public Class BrowserVenster
         End If
 
         'Titels van de menu items.
-        If Not OpzoekingWebBrowser.Url Is Nothing AndAlso InStr(OpzoekingWebBrowser.Url.ToString, "https") > 0 Then
-            ' InStr matches "https" anywhere in the address, not only in the scheme.
+        If Not OpzoekingWebBrowser.Url Is Nothing AndAlso OpzoekingWebBrowser.Url.Scheme = Uri.UriSchemeHttps Then
             SwitchenNaarHttpsToolStripMenuItem.Text = My.Resources.Switchen_naar_http
         Else
             SwitchenNaarHttpsToolStripMenuItem.Text = My.Resources.Switchen_naar_https
@@ -23,12 +22,12 @@ Public Class BrowserVenster
 
     Private Sub SwitchenNaarHttpsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SwitchenNaarHttpsToolStripMenuItem.Click
         ' The menu text always names the scheme the next click switches to.
-        If InStr(OpzoekingWebBrowser.Url.ToString, "https") > 0 Then
+        If OpzoekingWebBrowser.Url.Scheme = Uri.UriSchemeHttps Then
             ' Every navigation in this window sends the same user agent.
-            OpzoekingWebBrowser.Navigate(New Uri(Replace(OpzoekingWebBrowser.Url.ToString(), "https:", "http:")), Nothing, Nothing, WebOpzoeking.USER_AGENT)
+            OpzoekingWebBrowser.Navigate(New Uri(Replace(OpzoekingWebBrowser.Url.ToString(), "https:", "http:", 1, 1)), Nothing, Nothing, WebOpzoeking.USER_AGENT)
             SwitchenNaarHttpsToolStripMenuItem.Text = My.Resources.Switchen_naar_https
         Else
-            OpzoekingWebBrowser.Navigate(New Uri(Replace(OpzoekingWebBrowser.Url.ToString(), "http:", "https:")), Nothing, Nothing, WebOpzoeking.USER_AGENT)
+            OpzoekingWebBrowser.Navigate(New Uri(Replace(OpzoekingWebBrowser.Url.ToString(), "http:", "https:", 1, 1)), Nothing, Nothing, WebOpzoeking.USER_AGENT)
             SwitchenNaarHttpsToolStripMenuItem.Text = My.Resources.Switchen_naar_http
         End If
     End Sub

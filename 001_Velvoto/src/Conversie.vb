@@ -116,7 +116,9 @@ Public Class Conversie
 
     ' Kader omzetten naar layoutcodes
     Public Sub KaderConverteren()
-        Dim aantalParagrafen As Integer = selectie.Paragraphs.Count
+        ' One more than the frame's paragraphs: the MoveDown below steps one less, from the start
+        ' of the first paragraph to the line after the frame.
+        Dim aantalParagrafen As Integer = selectie.Paragraphs.Count + 1
         ' A one-paragraph frame is counted as two, so the MoveDown step is at least one paragraph
         ' and the closing code is not typed straight after the opening one.
         If aantalParagrafen = 1 Then
@@ -175,6 +177,10 @@ Public Class Conversie
             Exit Sub
         Else
             nominalisering = Split(selectie.Text, " van ")
+            If nominalisering.Length < 2 Then
+                MsgBox("Je hebt geen geldige tekst geselecteerd.")
+                Exit Sub
+            End If
 
             ' A second " van " is kept inside the object part.
             If nominalisering.Length > 2 Then
@@ -183,24 +189,20 @@ Public Class Conversie
 
             BestaatUitRestZins = RTrim(nominalisering(0))
 
-            ' The article check ignores case; then both the capitalised and the lowercase form are
-            ' removed once.
+            ' The article check ignores case; then the article is cut off the front, in whatever
+            ' case it was written.
             If LCase(Left(BestaatUitRestZins, 4)) = "het " Then
-                BestaatUitRestZins = Replace(BestaatUitRestZins, "Het ", "", 1, 1)
-                BestaatUitRestZins = Replace(BestaatUitRestZins, "het ", "", 1, 1)
+                BestaatUitRestZins = Mid(BestaatUitRestZins, 5)
             ElseIf LCase(Left(BestaatUitRestZins, 9)) = "voor het " Then
-                BestaatUitRestZins = Replace(BestaatUitRestZins, "Voor het ", "", 1, 1)
-                BestaatUitRestZins = Replace(BestaatUitRestZins, "voor het ", "", 1, 1)
+                BestaatUitRestZins = Mid(BestaatUitRestZins, 10)
                 ' "voor het"/"voor de" turn into a purpose clause. Example: "voor het schrijven
                 ' van de tekst" becomes "om de tekst te schrijven".
                 isVanEerderGeselecteerd = True
             ElseIf LCase(Left(BestaatUitRestZins, 8)) = "voor de " Then
-                BestaatUitRestZins = Replace(BestaatUitRestZins, "Voor de ", "", 1, 1)
-                BestaatUitRestZins = Replace(BestaatUitRestZins, "voor de ", "", 1, 1)
+                BestaatUitRestZins = Mid(BestaatUitRestZins, 9)
                 isVanEerderGeselecteerd = True
             ElseIf LCase(Left(BestaatUitRestZins, 3)) = "de " Then
-                BestaatUitRestZins = Replace(BestaatUitRestZins, "De ", "", 1, 1)
-                BestaatUitRestZins = Replace(BestaatUitRestZins, "de ", "", 1, 1)
+                BestaatUitRestZins = Mid(BestaatUitRestZins, 4)
             End If
 
             Dim werkwoord As String
@@ -243,7 +245,8 @@ Public Class Conversie
         End If
 
 
-        Woordjes = Split(selectie.Text, Splitser)
+        ' Only the first conjunction is a split point, so a longer list keeps all its items.
+        Woordjes = Split(selectie.Text, Splitser, 2)
         selectie.Text = Woordjes(1) & Splitser & Woordjes(0)
 
     End Sub
@@ -349,9 +352,10 @@ Public Class Conversie
     End Sub
 
     Private Sub SelectieValideren()
-        ' No text after trimming stops the conversion with an exception.
-        If selectie.Characters.Count <= 0 Then
-            Throw New ArgumentNullException(My.Resources.GeenTekstInSelectieFoutString)
+        ' An empty selection stops the conversion with an exception. (Word counts one character
+        ' for an empty selection, so its start and end are compared.)
+        If selectie.Start = selectie.End Then
+            Throw New ArgumentException(My.Resources.GeenTekstInSelectieFoutString)
         End If
     End Sub
 

@@ -285,8 +285,8 @@ volgende:
         WoordZoekenEnOpmerkingToevoegen("Hoog tijd om ", My.Resources.ClichéWaarschuwingString, False, True)
         WoordZoekenEnOpmerkingToevoegen("Aan jou om ", My.Resources.ClichéWaarschuwingString, False, True)
 
-        WoordZoekenEnOpmerkingToevoegen("tips en tricks", My.Resources.ClichéWaarschuwingString, False, False)
-        WoordZoekenEnOpmerkingToevoegen("Tips en tricks", My.Resources.ClichéWaarschuwingString, False, False)
+        WoordZoekenEnOpmerkingToevoegen("tips en tricks", My.Resources.ClichéWaarschuwingString, False, True)
+        WoordZoekenEnOpmerkingToevoegen("Tips en tricks", My.Resources.ClichéWaarschuwingString, False, True)
 
         WoordZoekenEnOpmerkingToevoegen("veel leesplezier", My.Resources.ClichéWaarschuwingString, False, False)
         WoordZoekenEnOpmerkingToevoegen("veel leesgenot", My.Resources.ClichéWaarschuwingString, False, False)
@@ -298,7 +298,7 @@ volgende:
         'Diversiteitstaal
         'Zie http://www.wablieft.be/nl/publicaties/over-etniciteit-en-racisme-in-de-media-hoe-herkennen-we-het
         WoordZoekenEnOpmerkingToevoegen("zigeuner", My.Resources.DiversiteitstaalWaarschuwingString, True, False, "http://www.vrt.be/taal/zigeuner-is-scheldwoord-en-dus-onaanvaardbaar")
-        WoordZoekenEnOpmerkingToevoegen("neger", My.Resources.DiversiteitstaalWaarschuwingString, False, False, "http://www.vrt.be/taal/neger-zwarte")
+        WoordZoekenEnOpmerkingToevoegen("neger", My.Resources.DiversiteitstaalWaarschuwingString, True, False, "http://www.vrt.be/taal/neger-zwarte")
 
         'Handicaps. Zie http://handicapenarbeid.be/dossiers-a-d/correct-taalgebruik/.
         WoordZoekenEnOpmerkingToevoegen("gehandicapte", My.Resources.DiversiteitstaalWaarschuwingString, True, False, "http://handicapenarbeid.be/dossiers-a-d/correct-taalgebruik/")
@@ -458,7 +458,7 @@ volgende:
 
         For i = 1 To doc.Words.Count
             woord = doc.Words(i).Text.Trim.ToLower()
-            If Regex.IsMatch(woord, "^[A-Za-z]*$") Then 'Enkel alfabet. Spaties en leestekens vormen een eigen woord.
+            If Regex.IsMatch(woord, "^[A-Za-z]+$") Then 'Enkel alfabet. Spaties en leestekens vormen een eigen woord.
                 ' Doubling single quotes keeps the Select filter expression valid.
                 tr = taaltabel.Select(String.Format("Woord = '{0}'", Replace(woord, "'", "''")))
                 If tr.Length = 0 Then
@@ -751,7 +751,8 @@ volgende:
                 If j >= selectie.Words.Count Then Exit For
                 'Hoofdletterongevoelig vergelijken
                 combinatiewoord = selectie.Words.Item(j).Text.ToLower().Trim()
-                If CombinatiewoordenParam.Contains(combinatiewoord) Then
+                ' A two-word entry such as "net als" is matched with the next word item.
+                If CombinatiewoordenParam.Contains(combinatiewoord) OrElse CombinatiewoordenParam.Contains(combinatiewoord & " " & selectie.Words.Item(j + 1).Text.ToLower().Trim()) Then
                     Try
                         'Opmerking toevoegen
                         co = New Conversie

@@ -13,34 +13,35 @@ Module Foutlogger
 
         ' True opens the file in append mode, so each call adds below earlier entries instead of
         ' overwriting them.
-        Dim StreamSchrijver As New IO.StreamWriter(PadParam, True)
-        With StreamSchrijver
-            .WriteLine("------------------------")
-            .WriteLine(DateTime.Now.ToString())
-            .WriteLine("------------------------")
-            .WriteLine("Exception zelf")
-            .WriteLine("------------------------")
-            .WriteLine(String.Format("Type exception:{0}{1}", vbTab, FoutParam.GetType().ToString))
-            .WriteLine(String.Format("Message:{0}{1}", vbTab, FoutParam.Message.ToString))
-            .WriteLine(String.Format("Stacktrace:{0}{1}", vbTab, FoutParam.StackTrace.ToString))
-            .WriteLine(String.Format("TargetSite:{0}{1}", vbTab, FoutParam.TargetSite.Name))
-            .WriteLine(String.Format("Source:{0}{1}", vbTab, FoutParam.Source.ToString))
-            .WriteLine("------------------------")
-            ' Only the first inner exception gets its own fields; deeper ones show up only through
-            ' its ToString output.
-            If FoutParam.InnerException IsNot Nothing Then
+        Using StreamSchrijver As New IO.StreamWriter(PadParam, True)
+            With StreamSchrijver
+                .WriteLine("------------------------")
+                .WriteLine(DateTime.Now.ToString())
+                .WriteLine("------------------------")
+                .WriteLine("Exception zelf")
+                .WriteLine("------------------------")
+                .WriteLine(String.Format("Type exception:{0}{1}", vbTab, FoutParam.GetType().ToString))
+                .WriteLine(String.Format("Message:{0}{1}", vbTab, FoutParam.Message.ToString))
+                .WriteLine(String.Format("Stacktrace:{0}{1}", vbTab, FoutParam.StackTrace))
+                .WriteLine(String.Format("TargetSite:{0}{1}", vbTab, FoutParam.TargetSite?.Name))
+                .WriteLine(String.Format("Source:{0}{1}", vbTab, FoutParam.Source))
+                .WriteLine("------------------------")
+                ' Only the first inner exception gets its own fields; deeper ones show up only through
+                ' its ToString output.
+                If FoutParam.InnerException IsNot Nothing Then
 
-                .WriteLine("InnerException")
-                .WriteLine("------------------------")
-                .WriteLine(String.Format("InnerException:{0}{1}", vbTab, FoutParam.InnerException.ToString))
-                .WriteLine(String.Format("InnerExceptionMessage:{0}{1}", vbTab, FoutParam.InnerException.Message.ToString))
-                .WriteLine(String.Format("InnerException StackTrace:{0}{1}", vbTab, FoutParam.InnerException.StackTrace.ToString))
-                .WriteLine(String.Format("InnerException TargetSite:{0}{1}", vbTab, FoutParam.InnerException.TargetSite.ToString))
-                .WriteLine("------------------------")
-            End If
-            ' Buffered lines reach the file only once Close flushes them.
-            .Close()
-        End With
+                    .WriteLine("InnerException")
+                    .WriteLine("------------------------")
+                    .WriteLine(String.Format("InnerException:{0}{1}", vbTab, FoutParam.InnerException.ToString))
+                    .WriteLine(String.Format("InnerExceptionMessage:{0}{1}", vbTab, FoutParam.InnerException.Message.ToString))
+                    .WriteLine(String.Format("InnerException StackTrace:{0}{1}", vbTab, FoutParam.InnerException.StackTrace))
+                    .WriteLine(String.Format("InnerException TargetSite:{0}{1}", vbTab, FoutParam.InnerException.TargetSite?.ToString))
+                    .WriteLine("------------------------")
+                End If
+                ' Buffered lines reach the file only once Close flushes them.
+                .Close()
+            End With
+        End Using
     End Sub
 
 End Module

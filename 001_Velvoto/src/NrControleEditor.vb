@@ -22,7 +22,7 @@ Public Class NrControleEditor
         If Not tekst = vbCr And Not tekst = String.Empty Then
 
             'overbodige spaties verwijderen
-            While Strings.Right(tekst, 1) = vbCr Or RSet(tekst, 1) = " "
+            While Strings.Right(tekst, 1) = vbCr Or Strings.Right(Globals.ThisAddIn.Application.Selection.Text, 1) = " "
                 ' Shrinks the selection by one character so the paragraph mark stays out of it and
                 ' is not overwritten when the tidied text is written back.
                 Globals.ThisAddIn.Application.Selection.MoveLeft(Word.WdUnits.wdCharacter, 1, Word.WdMovementType.wdExtend)

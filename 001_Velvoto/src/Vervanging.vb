@@ -554,6 +554,7 @@ Public Class Vervanging
             .Replacement.Text = NieuwWoordParam
             .MatchCase = IsHoofdlettergevoeligParam
             .MatchWildcards = True
+            .Wrap = Word.WdFindWrap.wdFindStop
             .Execute()
         End With
 

@@ -20,9 +20,9 @@ Public Class WebOpzoeking
     End Property
 
     Public Sub New(ByVal UrlParam As String)
-        ' UrlParam is a format string whose {0} receives the selected text as is; reading that
-        ' text can change the selection in the document.
-        Url = String.Format(UrlParam, GeselecteerdeTekst())
+        ' UrlParam is a format string whose {0} receives the selected text, escaped as URL data;
+        ' reading that text can change the selection in the document.
+        Url = String.Format(UrlParam, Uri.EscapeDataString(GeselecteerdeTekst()))
 
     End Sub
 
@@ -34,6 +34,7 @@ Public Class WebOpzoeking
             ' focus returns only after that.
             BroweserVensterInstance.OpzoekingWebBrowser.Navigate(New System.Uri(Url), Nothing, Nothing, USER_AGENT)
             BroweserVensterInstance.ShowDialog()
+            BroweserVensterInstance.Dispose()
         Else
             Try
                 System.Diagnostics.Process.Start(Url)
@@ -54,6 +55,7 @@ Public Class WebOpzoeking
         Dim BroweserVensterInstance As New BrowserVenster
         BroweserVensterInstance.OpzoekingWebBrowser.Navigate(New System.Uri(Url), Nothing, Nothing, USER_AGENT)
         BroweserVensterInstance.ShowDialog()
+        BroweserVensterInstance.Dispose()
         EindredactieRibbon.FocusTerugbrengen()
     End Sub
 

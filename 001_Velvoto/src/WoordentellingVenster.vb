@@ -79,8 +79,9 @@ Public Class WoordentellingVenster
     Private Sub TellingUitvoeren()
         Windows.Forms.Cursor.Current = Windows.Forms.Cursors.WaitCursor
         tabel = Eindredactie.WoordenTellen()
-        ' Starts unfiltered, sorted by Aantal descending so the most frequent words come first.
-        dv = New DataView(tabel, String.Empty, "Aantal DESC", DataViewRowState.CurrentRows)
+        ' Keeps the filter of the view it replaces (none at the first count), sorted by Aantal
+        ' descending so the most frequent words come first.
+        dv = New DataView(tabel, If(dv Is Nothing, String.Empty, dv.RowFilter), "Aantal DESC", DataViewRowState.CurrentRows)
         DataGridView1.DataSource = dv
         ' Word's own count for the active document, not a sum of the Aantal column.
         Label1.Text = My.Resources.WoordentellingConcatString & Globals.ThisAddIn.Application.ActiveDocument.Words.Count

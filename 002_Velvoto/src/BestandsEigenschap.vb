@@ -40,8 +40,9 @@ Module BestandsEigenschap
     Public Sub TrefwoordToevoegen(ByVal WoordParam As String)
         doc = Globals.ThisAddIn.Application.ActiveDocument
         With doc.BuiltInDocumentProperties
-            ' Keywords are separated by "; ", and the first is written alone with no separator.
-            If .Item(Word.WdBuiltInProperty.wdPropertyKeywords).value.ToString <> String.Empty Then
+            ' Keywords are separated by "; ", and the first is written alone with no separator. CStr
+            ' gives Nothing for a property with no value yet, which equals String.Empty.
+            If CStr(.Item(Word.WdBuiltInProperty.wdPropertyKeywords).value) <> String.Empty Then
                 Dim value As Object = doc.BuiltInDocumentProperties
                 value(Word.WdBuiltInProperty.wdPropertyKeywords).value = value(Word.WdBuiltInProperty.wdPropertyKeywords).value & "; " & WoordParam
             Else

@@ -74,11 +74,15 @@ Module Taalcorrectie
             doc.SaveAs(System.IO.Path.Combine(pad, aangepasteBestandsnaam))
             doc.Close()
 
-            Try
-                System.IO.File.Delete(System.IO.Path.Combine(pad, bestandsnaam))
-            Catch ex As Exception
-                MessageBox.Show("Verwijderen is mislukt, je hebt dus nog twee versies van dit bestand.", My.Resources.FoutString, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
-            End Try
+            ' When the name is unchanged, SaveAs overwrote the same file, so deleting it would
+            ' remove the result.
+            If Not aangepasteBestandsnaam = bestandsnaam Then
+                Try
+                    System.IO.File.Delete(System.IO.Path.Combine(pad, bestandsnaam))
+                Catch ex As Exception
+                    MessageBox.Show("Verwijderen is mislukt, je hebt dus nog twee versies van dit bestand.", My.Resources.FoutString, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+                End Try
+            End If
         End If
 
     End Sub
@@ -144,9 +148,9 @@ Module Taalcorrectie
                 End With
                 If DialoogvensterBestand.ShowDialog = System.Windows.Forms.DialogResult.OK Then
                     gekopieerdeBestandsnaam = DialoogvensterBestand.FileName
-                    ' Copy does not overwrite, so an existing target throws and is reported below.
-                    ' Cancelling copies nothing.
-                    System.IO.File.Copy(System.IO.Path.Combine(pad, aangepasteBestandsnaam), gekopieerdeBestandsnaam)
+                    ' The dialog has asked before an existing target is overwritten. Cancelling
+                    ' copies nothing.
+                    System.IO.File.Copy(System.IO.Path.Combine(pad, aangepasteBestandsnaam), gekopieerdeBestandsnaam, True)
                 End If
             Catch ex As Exception
                 MessageBox.Show("Kopiëren is mislukt, je zult het bestand dus zelf nog in de werkmap moeten zetten.", My.Resources.FoutString, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)

@@ -152,10 +152,10 @@ Public Class Conversies
 
     <Fact>
     Public Sub KaderWordtKadercodes()
-        Openen("<document><body><p>Voor</p><p border=""1"">Vergeet je kaart niet.</p><p>Na</p></body></document>")
-        Selecteren("Vergeet je kaart niet." & vbCr)
+        Openen("<document><body><p>Voor</p><p border=""1"">Vergeet je kaart niet.</p><p border=""1"">En je lamp.</p><p>Na</p></body></document>")
+        Selecteren("Vergeet je kaart niet." & vbCr & "En je lamp." & vbCr)
         Klik("CodeKaderButton")
-        Assert.Equal("Voor" & vbCr & "<kader>" & vbCr & "Vergeet je kaart niet." & vbCr & "</kader>" & vbCr & "Na" & vbCr, Verhaal())
+        Assert.Equal("Voor" & vbCr & "<kader>" & vbCr & "Vergeet je kaart niet." & vbCr & "En je lamp." & vbCr & "</kader>" & vbCr & "Na" & vbCr, Verhaal())
         Dim pad = IO.Path.GetTempFileName()
         App.ActiveDocument.SaveAs(pad)
         Assert.DoesNotContain("border=", IO.File.ReadAllText(pad))
@@ -205,6 +205,7 @@ Public Class Zinsbouw
     <Theory>
     <InlineData("NevenschikkingButton", "Doe er zout en peper bij.", "zout en peper", "Doe er peper en zout bij.")>
     <InlineData("NevenschikkingButton", "Neem thee of koffie mee.", "thee of koffie", "Neem koffie of thee mee.")>
+    <InlineData("NevenschikkingButton", "Doe er zout en peper en look bij.", "zout en peper en look", "Doe er peper en look en zout bij.")>
     <InlineData("WatBetreftButton", "Maar wat betreft de kosten: niets.", "wat betreft de kosten", "Maar Wat de kosten betreft: niets.")>
     <InlineData("NominaliseringButton", "Dat is de verwerking van gegevens.", "de verwerking van gegevens", "Dat is Gegevens verwerken.")>
     <InlineData("NominaliseringButton", "Tijd voor het schrijven van de tekst.", "voor het schrijven van de tekst", "Tijd Om de tekst te schrijven.")>
@@ -226,6 +227,11 @@ Public Class Zinsbouw
             Assert.Equal("Je hebt geen geldige tekst geselecteerd.", getoond.Single())
             Assert.Equal("Een zin zonder voegwoord." & vbCr, Verhaal())
         Next
+        ' " van" at the end of the selection, inside a longer word, is no " van " either.
+        Openen("Dat is de verwerking vanavond.")
+        Selecteren("de verwerking van")
+        Assert.Equal("Je hebt geen geldige tekst geselecteerd.", Klik("NominaliseringButton", DialogResult.OK).Single())
+        Assert.Equal("Dat is de verwerking vanavond." & vbCr, Verhaal())
     End Sub
 End Class
 
@@ -424,8 +430,6 @@ Public Class Vensters
             Assert.All(hits, Sub(h) Assert.Equal("kan", Verhaal().Substring(h(0), h(1) - h(0))))
             App.ActiveDocument.Range(0, 0).InsertBefore("Misschien. ")
             v.HertellenButton.PerformClick()
-            v.TwijfelstijlRadioButton.Checked = False
-            v.TwijfelstijlRadioButton.Checked = True
             Assert.Equal({"kan=2", "misschien=2"}, rijen().OrderBy(Function(x) x))
         Finally
             v.Close()
@@ -477,11 +481,22 @@ Public Class Vensters
     End Sub
 End Class
 
+Public Class Foutlog
+    <Fact>
+    Public Sub OokEenNooitGegooideFoutWordtGelogd()
+        Dim pad = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Garnolio\foutlog.txt"
+        Velvoto.Foutlogger.Loggen(New InvalidOperationException("nooit gegooid", New Exception("ook niet")))
+        Dim log = IO.File.ReadAllText(pad)
+        Assert.Contains("Message:" & vbTab & "nooit gegooid", log)
+        Assert.Contains("InnerExceptionMessage:" & vbTab & "ook niet", log)
+    End Sub
+End Class
+
 Public Class Controles
     <Fact>
     Public Sub NrControleNetjesEnBeschrijving()
         Openen("Bel 070/245.245 of 0123 nu.")
-        Selecteren("070/245.245")
+        Selecteren("070/245.245 ") ' with its trailing space, as a double-click selects it
         Dim getoond = Klik("NrControleButton", DialogResult.OK)
         Assert.Equal("Antigifcentrum", getoond.Single())
         Assert.Equal("Bel 070-245 245 of 0123 nu." & vbCr, Verhaal())

@@ -410,6 +410,9 @@ Public Class Taalcorrectie
         Velvoto.Taalcorrectie.Resetten()
         Assert.False(App.ActiveDocument.Final)
         Assert.StartsWith(", op ", Status())
+        ' An "ngl" document closed provisionally again keeps its file.
+        Beantwoorden(AddressOf Velvoto.Taalcorrectie.Afsluiten, DialogResult.Yes)
+        Assert.Equal({"ngl tekst.docx"}, IO.Directory.GetFiles(doc.Path).Select(AddressOf IO.Path.GetFileName))
     End Sub
 
     <Fact>
@@ -436,6 +439,7 @@ Public Class BestandsEigenschap
         Assert.Matches("^Tweede, op .+ om .+$", regels(1))
         Velvoto.BestandsEigenschap.CommentSchrijven("Enige")
         Assert.Matches("^Enige, op .+ om .+$", Status())
+        App.ActiveDocument.BuiltInDocumentProperties(Word.WdBuiltInProperty.wdPropertyKeywords).Value = Nothing
         Velvoto.BestandsEigenschap.TrefwoordToevoegen("kamp")
         Velvoto.BestandsEigenschap.TrefwoordToevoegen("tocht")
         Assert.Equal("kamp; tocht", CStr(App.ActiveDocument.BuiltInDocumentProperties(Word.WdBuiltInProperty.wdPropertyKeywords).Value))
