@@ -153,17 +153,15 @@ Public Class Conversie
         End If
 
         ' Percentage gedeelte uit de selectie halen
-        percentages = Split(selectie.Text, vanSteunwoord)
+        percentages = Split(selectie.Text, vanSteunwoord, 2)
 
         ' Basis uit het percentage halen en bijsnijden
         basis = RTrim(percentages(0))
         ' Eventueel lidwoord vooraan schrappen
         If LCase(Left(basis, 4)) = "het " Then
-            basis = Replace(basis, "Het ", "", 1, 1)
-            basis = Replace(basis, "het ", "", 1, 1)
+            basis = Mid(basis, 5)
         ElseIf LCase(Left(basis, 3)) = "de " Then
-            basis = Replace(basis, "De ", "", 1, 1)
-            basis = Replace(basis, "de ", "", 1, 1)
+            basis = Mid(basis, 4)
         End If
 
         ' Zinsdeel er na zetten, zonder de eventuele gerunds/nominalisering
@@ -173,9 +171,9 @@ Public Class Conversie
         ' "organisatie" to "organiseren".
         For Each woord In Split(basis)
             If Right(woord, 3) = "ing" Then
-                woord = Replace(woord, "ing", "en")
+                woord = Left(woord, Len(woord) - 3) & "en"
             ElseIf Right(woord, 4) = "atie" Then
-                woord = Replace(woord, "atie", "eren")
+                woord = Left(woord, Len(woord) - 4) & "eren"
             End If
 
             zin = zin & " " & woord
@@ -195,9 +193,9 @@ Public Class Conversie
             Exit Sub
         End If
 
-        zin = Split(selectie.Text, enSteunwoord)
+        zin = Split(selectie.Text, enSteunwoord, 2)
 
-        ' "A en B" becomes "B en A"; text after a second " en " is dropped.
+        ' "A en B" becomes "B en A"; a second " en " stays in B: "A en B en C" becomes "B en C en A".
         selectie.Text = zin(1) & enSteunwoord & zin(0)
     End Sub
 
@@ -240,7 +238,7 @@ Public Class Conversie
                 (Left(woord, 2) = "ge" Or left(woord, 3) = "ver" Or _
                  left(woord, 2) = "be")) Then
 
-                zin = woord & " " & zin
+                zin = zin & " " & woord
             End If
         Next
 

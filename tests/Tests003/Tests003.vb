@@ -151,16 +151,18 @@ End Class
 Public Class Zinsbouw
     <Fact>
     Public Sub DeVierHerschikkingenHerschrijvenDeSelectie()
-        Openen("Neem zout en peper mee." & vbLf & "Wat betreft de kosten, niets." & vbLf & "De verwerking van gegevens." & vbLf & "Het zal gespeeld worden.")
-        Selecteren("zout en peper")
+        Openen("Neem zout en peper en olie mee." & vbLf & "Wat betreft de kosten, niets." & vbLf & "De tweede verwerking van gegevens van leden." & vbLf & "Het zal gespeeld worden.")
+        Selecteren("zout en peper en olie")
         Klik("NevenschikkingButton")
         Selecteren("Wat betreft de kosten")
         Klik("WatBetreftButton")
-        Selecteren("De verwerking van gegevens")
+        Selecteren("De tweede verwerking van gegevens van leden")
         Klik("NominaliseringButton")
         Selecteren("zal gespeeld worden")
         Klik("WerkwoordgroepButton")
-        Assert.Equal("Neem peper en zout mee." & vbCr & "Wat de kosten betreft, niets." & vbCr & "Gegevens verwerken." & vbCr & "Het gespeeld zal worden." & vbCr, Verhaal())
+        ' No text after a second "en" or "van" is lost; only the article goes, not "de " at the end
+        ' of "tweede"; the participle goes last.
+        Assert.Equal("Neem peper en olie en zout mee." & vbCr & "Wat de kosten betreft, niets." & vbCr & "Gegevens van leden tweede verwerken." & vbCr & "Het zal worden gespeeld." & vbCr, Verhaal())
     End Sub
 
     <Fact>
