@@ -15,7 +15,7 @@ Public Class InstellingenVervangingVenster
         If BevestigingCheckBox.Checked Then
             ' Hidden first because this form is TopMost and would cover the per-change prompts.
             Me.Hide()
-            Dim Vervang As New VervangMetOptiesVenster(ZoekwoordTextBox.Text, VervangwoordTextBox.Text, String.Empty, String.Empty, String.Empty, False, False)
+            Dim Vervang As New VervangMetOptiesVenster(ZoekwoordTextBox.Text, VervangwoordTextBox.Text, String.Empty, String.Empty, String.Empty, False, False, HoofdlettersCheckBox.Checked)
             Vervang.VervangingenUitvoeren()
             Vervang.Close()
         Else

@@ -11,6 +11,7 @@ Public Partial Class VervangMetOptiesVenster
     Private ReadOnly mUitleg As String
     Private ReadOnly mMetBegingrens As Boolean
     Private ReadOnly mMetEindgrens As Boolean
+    Private ReadOnly mHoofdlettergevoelig As Boolean
     Private ReadOnly verb As New Vervanging
     ''' <summary>
     ''' Searching and replacing move this selection, so the cursor ends at the last handled match.
@@ -39,6 +40,7 @@ Public Partial Class VervangMetOptiesVenster
             Me.mUitleg = String.Empty
             VensterInitialiseren()
         End If
+        InstellingenVervangMetOptiesVenster.Dispose()
 
     End Sub
 
@@ -50,8 +52,10 @@ Public Partial Class VervangMetOptiesVenster
     ''' <param name="UitlegParam">Uitleg bij de wijzigingen</param>
     ''' <param name="MetBegingrensParam">Of er alleen woorden gezocht worden die beginnen op</param>
     ''' <param name="MetEindgrensParam">Of er alleen woorden gezocht worden die eindigen op</param>
+    ''' <param name="HoofdlettergevoeligParam">Of er op exacte hoofdletters gezocht wordt</param>
     Public Sub New(ByVal ZoektermParam As String, ByVal OptieParam1 As String, ByVal OptieParam2 As String, ByVal OptieParam3 As String, _
-                   Optional ByVal UitlegParam As String = "", Optional ByVal MetBegingrensParam As Boolean = False, Optional ByVal MetEindgrensParam As Boolean = False)
+                   Optional ByVal UitlegParam As String = "", Optional ByVal MetBegingrensParam As Boolean = False, Optional ByVal MetEindgrensParam As Boolean = False, _
+                   Optional ByVal HoofdlettergevoeligParam As Boolean = False)
 
         ' Dit aanroep is vereist door de Windows Form Designer.
         InitializeComponent()
@@ -65,6 +69,7 @@ Public Partial Class VervangMetOptiesVenster
 
         Me.mMetBegingrens = MetBegingrensParam
         Me.mMetEindgrens = MetEindgrensParam
+        Me.mHoofdlettergevoelig = HoofdlettergevoeligParam
 
         ' Initialiseer de dialoogvenster en toon eventuele uitleg
         VensterInitialiseren()
@@ -96,6 +101,7 @@ Public Partial Class VervangMetOptiesVenster
 
         With selectie.Find
             .Text = mZoekterm
+            .MatchCase = mHoofdlettergevoelig
             .Forward = True
             .Wrap = Word.WdFindWrap.wdFindStop
 
@@ -110,8 +116,10 @@ Public Partial Class VervangMetOptiesVenster
                 If result = Windows.Forms.DialogResult.OK Then
                     If CustomOptieRadioButton.Checked Then
                         verb.SelectieVervangen(CustomVervangingTextBox.Text)
-                        ' Cleared so the typed text is not offered again for the next match.
+                        ' Cleared and unchecked so the typed text is not offered again for the next
+                        ' match.
                         CustomVervangingTextBox.Text = String.Empty
+                        CustomOptieRadioButton.Checked = False
                         ' Moving right collapses the selection past the replaced text, so the next
                         ' search starts after it and does not match inside the new text.
                         selectie.MoveRight(Word.WdUnits.wdCharacter, 1)
@@ -132,8 +140,8 @@ Public Partial Class VervangMetOptiesVenster
                     End If
                 ElseIf result = Windows.Forms.DialogResult.Ignore Then
                     selectie.MoveRight(Word.WdUnits.wdCharacter, 1)
-                ElseIf result = Windows.Forms.DialogResult.Abort Then
-                    ' Stops at once. Remaining matches are left unchanged.
+                ElseIf result = Windows.Forms.DialogResult.Abort OrElse result = Windows.Forms.DialogResult.Cancel Then
+                    ' Stop, or the window closed: stops at once. Remaining matches are left unchanged.
                     Return
                 End If
                 selectie.Find.Execute()
@@ -174,7 +182,7 @@ Public Partial Class VervangMetOptiesVenster
 
         ' When option 1 is the only suggestion, it is preselected so OK replaces without another
         ' click.
-        If mOptie2 = String.Empty AndAlso mOptie3 = String.Empty Then
+        If mOptie1 <> String.Empty AndAlso mOptie2 = String.Empty AndAlso mOptie3 = String.Empty Then
             Optie1RadioButton.Checked = True
         End If
 

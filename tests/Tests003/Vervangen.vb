@@ -51,6 +51,10 @@ Public Class Vervangen
         Openen("Kaas en kaas.")
         Klik("VervangButton", Invullen("Kaas", "Brood", hoofdletters:=True))
         Assert.Equal("Brood en kaas." & vbCr, Verhaal())
+        ' With confirmation too: only "Kaas" is offered.
+        Openen("Kaas en kaas.")
+        Klik("VervangButton", Invullen("Kaas", "Brood", True, True), DialogResult.OK, DialogResult.OK)
+        Assert.Equal("Brood en kaas." & vbCr, Verhaal())
     End Sub
 
     <Fact>
@@ -93,4 +97,22 @@ Public Class Vervangen
         Assert.Equal(3, getoond.Count)
         Assert.Equal("Gelieve hier en graag daar." & vbCr, Verhaal())
     End Sub
+
+    <Fact>
+    Public Sub VervangMetOptiesVergeetDeEigenTekstEnStoptBijSluiten()
+        Openen("Gelieve a. Gelieve b. Gelieve c.")
+        Dim opties As Action(Of Form) =
+            Sub(f)
+                Veld(Of TextBox)(f, "ZoekwoordTextBox").Text = "gelieve"
+                Veld(Of TextBox)(f, "Vervangwoord1TextBox").Text = "graag"
+                Veld(Of TextBox)(f, "Vervangwoord2TextBox").Text = "wil je"
+                f.DialogResult = DialogResult.OK
+            End Sub
+        ' Own text for the first hit; OK on the second asks for a choice; the close box (Cancel) stops.
+        Dim getoond = Klik("VervangMetOptiesButton", opties, Kiezen(Nothing, "best"), DialogResult.OK, DialogResult.OK, DialogResult.Cancel, DialogResult.Abort)
+        Assert.Equal("Je hebt geen keuze gemaakt.", getoond(3))
+        Assert.Equal(5, getoond.Count)
+        Assert.Equal("Best a. Gelieve b. Gelieve c." & vbCr, Verhaal())
+    End Sub
 End Class
+
