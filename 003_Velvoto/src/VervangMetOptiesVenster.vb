@@ -87,6 +87,10 @@ Public Partial Class VervangMetOptiesVenster
         ' With both bounds, MatchWholeWord is also set.
         If mMetBegingrens AndAlso mMetEindgrens Then selectie.Find.MatchWholeWord = True
 
+        ' Word's wildcard search always matches case, so without case sensitivity each letter is
+        ' searched in both cases. Example: "middels" becomes "[mM][iI][dD][dD][eE][lL][sS]".
+        If Not mHoofdlettergevoelig AndAlso (mMetBegingrens OrElse mMetEindgrens) Then mZoekterm = String.Concat(mZoekterm.Select(Function(c) If(Char.IsLetter(c), "[" & Char.ToLower(c) & Char.ToUpper(c) & "]", CStr(c))))
+
         If mMetBegingrens Then
             ' In Word wildcard syntax "<" anchors the term to a word start and ">" to a word end.
             ' Both need MatchWildcards.

@@ -482,7 +482,9 @@ Public Class Vervanging
         'Opbouw string samenstellen
         Dim strVoorwaarden As StringBuilder = New StringBuilder
         If MetBegingrensParam Then strVoorwaarden.Append("<")
-        strVoorwaarden.Append(WoordParam)
+        ' Word's wildcard search always matches case, so without case sensitivity each letter is
+        ' searched in both cases. Example: "ivm" becomes "[iI][vV][mM]".
+        strVoorwaarden.Append(If(IsHoofdlettergevoeligParam, WoordParam, String.Concat(WoordParam.Select(Function(c) If(Char.IsLetter(c), "[" & Char.ToLower(c) & Char.ToUpper(c) & "]", CStr(c))))))
         If MetEindgrensParam Then strVoorwaarden.Append(">")
 
         OpmaakVervangingResetten()
@@ -495,6 +497,7 @@ Public Class Vervanging
             .Replacement.Text = NieuwWoordParam
             .MatchCase = IsHoofdlettergevoeligParam
             .MatchWildcards = True
+            .Wrap = Word.WdFindWrap.wdFindStop
             'Je moet de begin- en eindvoorwaarde alleen zoeken, niet vervangen.
             .Execute()
         End With

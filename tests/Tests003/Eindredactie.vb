@@ -172,4 +172,30 @@ Public Class Eindredactie
         Assert.False(App.Documents.Cast(Of Word.Document)().Contains(doc))
         Assert.True(IO.File.Exists(doc.FullName))
     End Sub
+
+    <Fact>
+    Public Sub WoordgrensregelsVindenOokHoofdlettersEnStoppen()
+        Beantwoorden(Sub() AddIn())
+        Dim map = IO.Path.Combine(IO.Path.GetTempPath(), "velvoto003-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(map)
+        ' The replacement holds the term itself; no plain rule before it stops Find from wrapping.
+        IO.File.WriteAllText(IO.Path.Combine(map, "VerbeteringsInstellingen.xml"),
+            "<Vervangingen><ZonderMeer><WoordgrensVervanging><Zoekterm>vzw</Zoekterm><Vervangterm>vzw (vereniging zonder winstoogmerk)</Vervangterm>" &
+            "<Begingrens>True</Begingrens><Eindgrens>True</Eindgrens></WoordgrensVervanging></ZonderMeer><MetOpties><WoordgrensVervanging>" &
+            "<Zoekterm>middels</Zoekterm><Optie1>via</Optie1><Optie2/><Optie3/>" &
+            "<Begingrens>True</Begingrens><Eindgrens>True</Eindgrens></WoordgrensVervanging></MetOpties></Vervangingen>")
+        Openen("Een vzw. Vzw of niet. Middels de bus.")
+        Dim instellingen = Velvoto.MySettings.Default
+        Dim pad = instellingen.Verbeteringsinstellingenpad
+        Try
+            instellingen.Verbeteringsinstellingenpad = map
+            ' Dialogs: "middels" (its one option), the status, no feedback, the closing info.
+            Klik("EindredactieButton", DialogResult.OK, DialogResult.OK, DialogResult.No, DialogResult.OK)
+        Finally
+            instellingen.Verbeteringsinstellingenpad = pad
+            IO.Directory.Delete(map, True)
+        End Try
+        Assert.Equal("Een vzw (vereniging zonder winstoogmerk). Vzw (vereniging zonder winstoogmerk) of niet. Via de bus." & vbCr, Verhaal())
+    End Sub
 End Class
+
