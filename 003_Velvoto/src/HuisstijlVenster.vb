@@ -22,13 +22,13 @@ Public Class HuisstijlVenster
         If My.Settings.DefaultTitellettertype <> String.Empty Then
             ' A saved font that cannot be selected is ignored and the current selection stays.
             Try
-                TitelComboBox.SelectedValue = My.Settings.DefaultTitellettertype
+                TitelComboBox.SelectedItem = My.Settings.DefaultTitellettertype
             Catch ex As Exception
             End Try
         End If
         If My.Settings.DefaultTekstlettertype <> String.Empty Then
             Try
-                TekstComboBox.SelectedValue = My.Settings.DefaultTekstlettertype
+                TekstComboBox.SelectedItem = My.Settings.DefaultTekstlettertype
             Catch ex As Exception
             End Try
         End If

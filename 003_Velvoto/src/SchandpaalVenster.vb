@@ -11,7 +11,8 @@ Public Class SchandpaalVenster
 
         ' An AdNr of 0 means not yet registered; it is asked once and saved.
         If My.Settings.AdNr = 0 Then
-            My.Settings.AdNr = InputBox("Wat is je AD-nr?", "Registratie")
+            ' Cancelled or not a number: AdNr stays 0 and is asked again next time.
+            Integer.TryParse(InputBox("Wat is je AD-nr?", "Registratie"), My.Settings.AdNr)
             My.Settings.Save()
         End If
 
@@ -25,11 +26,15 @@ Public Class SchandpaalVenster
     End Sub
 
     Private Sub OpslaanButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpslaanButton.Click
+        ' Not saved: the window stays open with the input, and the dialog does not return OK.
+        If Not Opslaan() Then
+            Me.DialogResult = Windows.Forms.DialogResult.None
+            Exit Sub
+        End If
         Clipboard.SetText(VerbeteringTextBox.Text)
 
         ' The clipboard copy and the upload read the text boxes, so both must come before
         ' VensterResetten empties them.
-        Opslaan()
         VensterResetten()
         Me.Hide()
     End Sub
@@ -58,10 +63,11 @@ Public Class SchandpaalVenster
 #End Region
 
 #Region "Subs / Functies"
-    Private Sub Opslaan()
+    ''' <summary>Uploads the entry; returns whether it was saved.</summary>
+    Private Function Opslaan() As Boolean
         If InputValideren() = False Then
             MessageBox.Show("De gegevens zijn onvolledig of onjuist.", My.Resources.FoutString, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
-            Exit Sub
+            Exit Function
         End If
 
         Dim netwerk As New Microsoft.VisualBasic.Devices.Network
@@ -72,13 +78,13 @@ Public Class SchandpaalVenster
             Try
                 netwerk.Ping("intranet")
 
-                Dim webservice As New Schandpaal.WebService
-                ' The web service is called as the logged-on Windows user.
-                webservice.Credentials = System.Net.CredentialCache.DefaultNetworkCredentials
+                Using webservice As New Schandpaal.WebService
+                    ' The web service is called as the logged-on Windows user.
+                    webservice.Credentials = System.Net.CredentialCache.DefaultNetworkCredentials
 
-                webservice.EntryUploaden(FoutTextBox.Text, VerbeteringTextBox.Text, CommentaarTextBox.Text, TitelTextBox.Text, Date.Now.Date, My.Settings.AdNr)
-
-                webservice.Dispose()
+                    webservice.EntryUploaden(FoutTextBox.Text, VerbeteringTextBox.Text, CommentaarTextBox.Text, TitelTextBox.Text, Date.Parse(DatumTextBox.Text).Date, My.Settings.AdNr)
+                End Using
+                Opslaan = True
             Catch ex As Exception
                 MessageBox.Show(My.Resources.UploadenMisluktString, My.Resources.FoutString, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
                 MessageBox.Show(ex.Message, My.Resources.FoutString, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
@@ -87,7 +93,7 @@ Public Class SchandpaalVenster
             MessageBox.Show(My.Resources.IntranetverbindingFoutString, My.Resources.FoutString, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         End If
         Cursor.Current = Cursors.Default
-    End Sub
+    End Function
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Function InputValideren() As Boolean
         Dim datum As Date

@@ -175,3 +175,44 @@ Public Class Zinsbouw
         Assert.Equal("Neem zout mee." & vbCr, Verhaal())
     End Sub
 End Class
+
+Public Class Vensters
+    <Fact>
+    Public Sub HuisstijlKiestDeBewaardeLettertypes()
+        Beantwoorden(Sub() AddIn())
+        Dim fonts = Enumerable.Range(1, App.FontNames.Count).Select(Function(i) App.FontNames(i)).OrderBy(Function(n) n).ToList()
+        Velvoto.MySettings.Default.DefaultTekstlettertype = fonts.Last()
+        Velvoto.MySettings.Default.DefaultTitellettertype = fonts(fonts.Count \ 2)
+        Dim v As New Velvoto.HuisstijlVenster
+        v.Show()
+        Try
+            Assert.Equal(fonts.Last(), v.TekstComboBox.SelectedItem)
+            Assert.Equal(fonts(fonts.Count \ 2), v.TitelComboBox.SelectedItem)
+        Finally
+            v.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SchandpaalOpentZonderAdNrEnHoudtOnvolledigeInvoer()
+        Beantwoorden(Sub() AddIn())
+        Velvoto.MySettings.Default.AdNr = 0
+        Dim v As New Velvoto.SchandpaalVenster
+        ' The registration question cancelled: the window opens all the same.
+        Assert.Equal({"Registratie Wat is je AD-nr?"}, Beantwoorden(Sub() v.Show(), DialogResult.Cancel))
+        Try
+            Assert.True(v.Visible)
+            v.FoutTextBox.Text = "fout"
+            v.VerbeteringTextBox.Text = "verbetering"
+            ' No title, then no correction either: the message each time, and the input stays.
+            Assert.Equal({"De gegevens zijn onvolledig of onjuist."}, Beantwoorden(Sub() v.OpslaanButton.PerformClick(), DialogResult.OK))
+            Assert.True(v.Visible)
+            Assert.Equal("verbetering", v.VerbeteringTextBox.Text)
+            v.VerbeteringTextBox.Text = ""
+            Assert.Equal({"De gegevens zijn onvolledig of onjuist."}, Beantwoorden(Sub() v.OpslaanButton.PerformClick(), DialogResult.OK))
+            Assert.Equal("fout", v.FoutTextBox.Text)
+        Finally
+            v.Close()
+        End Try
+    End Sub
+End Class
