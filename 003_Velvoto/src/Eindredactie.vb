@@ -268,9 +268,8 @@ Module Eindredactie
             woord = doc.Words(i).Text.Trim.ToLower
 
             ' Only plain ASCII letters qualify, so words with accents, digits or hyphens are not
-            ' counted. The * also matches an empty string, so tokens that trim to nothing, such as
-            ' spaces and paragraph marks, are counted under an empty word.
-            Dim isValid As Boolean = Regex.IsMatch(woord, "^[A-Za-z]*$")
+            ' counted, nor tokens that trim to nothing, such as spaces and paragraph marks.
+            Dim isValid As Boolean = Regex.IsMatch(woord, "^[A-Za-z]+$")
 
             If isValid Then
                 ' DataTable.Select filter syntax escapes a single quote by doubling it.

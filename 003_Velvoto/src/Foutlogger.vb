@@ -21,35 +21,38 @@ Module Foutlogger
         ' writer does not create it.
         sw = New System.IO.StreamWriter(PadParam, True)
 
-        With sw
-            .WriteLine("------------------------")
-            .WriteLine(DateTime.Now.ToString())
-            .WriteLine("------------------------")
-            .WriteLine("Exception zelf")
-            .WriteLine("------------------------")
-            .WriteLine(String.Format("Type exception:{0}{1}", vbTab, FoutParam.GetType().ToString()))
-            .WriteLine(String.Format("Message:{0}{1}", vbTab, FoutParam.Message.ToString()))
-            .WriteLine(String.Format("Stacktrace:{0}{1}", vbTab, FoutParam.StackTrace.ToString()))
-            .WriteLine(String.Format("TargetSite:{0}{1}", vbTab, FoutParam.TargetSite.Name))
-            .WriteLine(String.Format("Source:{0}{1}", vbTab, FoutParam.Source.ToString()))
-            .WriteLine("------------------------")
-            ' Only the first inner exception is written; deeper nesting is not walked.
-            If Not FoutParam.InnerException Is Nothing Then
-
-                .WriteLine("InnerException")
+        ' Using closes the writer also when a write throws.
+        Using sw
+            With sw
                 .WriteLine("------------------------")
-
-                .WriteLine(String.Format("InnerException:{0}{1}", vbTab, FoutParam.InnerException.ToString()))
-                .WriteLine(String.Format("InnerExceptionMessage:{0}{1}", vbTab, FoutParam.InnerException.Message.ToString()))
-                .WriteLine(String.Format("InnerException StackTrace:{0}{1}", vbTab, FoutParam.InnerException.StackTrace.ToString()))
-                .WriteLine(String.Format("InnerException TargetSite:{0}{1}", vbTab, FoutParam.InnerException.TargetSite.ToString()))
+                .WriteLine(DateTime.Now.ToString())
                 .WriteLine("------------------------")
+                .WriteLine("Exception zelf")
+                .WriteLine("------------------------")
+                .WriteLine(String.Format("Type exception:{0}{1}", vbTab, FoutParam.GetType().ToString()))
+                .WriteLine(String.Format("Message:{0}{1}", vbTab, FoutParam.Message.ToString()))
+                .WriteLine(String.Format("Stacktrace:{0}{1}", vbTab, FoutParam.StackTrace.ToString()))
+                .WriteLine(String.Format("TargetSite:{0}{1}", vbTab, FoutParam.TargetSite.Name))
+                .WriteLine(String.Format("Source:{0}{1}", vbTab, FoutParam.Source.ToString()))
+                .WriteLine("------------------------")
+                ' Only the first inner exception is written; deeper nesting is not walked.
+                If Not FoutParam.InnerException Is Nothing Then
 
-            End If
+                    .WriteLine("InnerException")
+                    .WriteLine("------------------------")
 
-            ' Closing flushes the buffered lines to disk.
-            .Close()
-        End With
+                    .WriteLine(String.Format("InnerException:{0}{1}", vbTab, FoutParam.InnerException.ToString()))
+                    .WriteLine(String.Format("InnerExceptionMessage:{0}{1}", vbTab, FoutParam.InnerException.Message.ToString()))
+                    .WriteLine(String.Format("InnerException StackTrace:{0}{1}", vbTab, FoutParam.InnerException.StackTrace.ToString()))
+                    .WriteLine(String.Format("InnerException TargetSite:{0}{1}", vbTab, FoutParam.InnerException.TargetSite.ToString()))
+                    .WriteLine("------------------------")
+
+                End If
+
+                ' Closing flushes the buffered lines to disk.
+                .Close()
+            End With
+        End Using
 
     End Sub
 End Module

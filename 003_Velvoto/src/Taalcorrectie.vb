@@ -120,7 +120,7 @@ Module Taalcorrectie
             NieuweBestandsnaam = Replace(HuidigeBestandsnaam, "!!!", "oké ")
         ElseIf InStr(HuidigeBestandsnaam, "ngl ") = 1 Then
             'Bestand met "ngl xxx" bewaren als "oké xxx"
-            NieuweBestandsnaam = HuidigeBestandsnaam.Replace("ngl", "oké").Replace("!!! ", "")
+            NieuweBestandsnaam = Replace(HuidigeBestandsnaam, "ngl", "oké", 1, 1).Replace("!!! ", "")
         ElseIf InStr(HuidigeBestandsnaam, "oké") <= 0 Then
             'Bestand met "xxx" bewaren als "oké xxx"
             NieuweBestandsnaam = "oké " & HuidigeBestandsnaam

@@ -20,9 +20,9 @@ Public Class WebOpzoeking
 
 
     Public Sub New(ByVal UrlParam As String)
-        ' UrlParam is a format string whose {0} receives the text; the constructor throws
-        ' ArgumentException when the result is not an absolute URI.
-        Url = String.Format(UrlParam, GeselecteerdeTekst)
+        ' UrlParam is a format string whose {0} receives the text, escaped for a URL; the
+        ' constructor throws ArgumentException when the result is not an absolute URI.
+        Url = String.Format(UrlParam, Uri.EscapeDataString(GeselecteerdeTekst))
     End Sub
 
 
