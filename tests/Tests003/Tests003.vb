@@ -151,16 +151,18 @@ End Class
 Public Class Zinsbouw
     <Fact>
     Public Sub DeVierHerschikkingenHerschrijvenDeSelectie()
-        Openen("Neem zout en peper mee." & vbLf & "Wat betreft de kosten, niets." & vbLf & "De verwerking van gegevens." & vbLf & "Het zal gespeeld worden.")
-        Selecteren("zout en peper")
+        Openen("Neem zout en peper en olie mee." & vbLf & "Wat betreft de kosten, niets." & vbLf & "De tweede verwerking van gegevens van leden." & vbLf & "Het zal gespeeld worden.")
+        Selecteren("zout en peper en olie")
         Klik("NevenschikkingButton")
         Selecteren("Wat betreft de kosten")
         Klik("WatBetreftButton")
-        Selecteren("De verwerking van gegevens")
+        Selecteren("De tweede verwerking van gegevens van leden")
         Klik("NominaliseringButton")
         Selecteren("zal gespeeld worden")
         Klik("WerkwoordgroepButton")
-        Assert.Equal("Neem peper en zout mee." & vbCr & "Wat de kosten betreft, niets." & vbCr & "Gegevens verwerken." & vbCr & "Het gespeeld zal worden." & vbCr, Verhaal())
+        ' No text after a second "en" or "van" is lost; only the article goes, not "de " at the end
+        ' of "tweede"; the participle goes last.
+        Assert.Equal("Neem peper en olie en zout mee." & vbCr & "Wat de kosten betreft, niets." & vbCr & "Gegevens van leden tweede verwerken." & vbCr & "Het zal worden gespeeld." & vbCr, Verhaal())
     End Sub
 
     <Fact>
@@ -171,5 +173,46 @@ Public Class Zinsbouw
         getoond.AddRange(Klik("NominaliseringButton", DialogResult.OK))
         Assert.Equal({"Je hebt geen geldige tekst geselecteerd.", "Je hebt geen geldige tekst geselecteerd."}, getoond)
         Assert.Equal("Neem zout mee." & vbCr, Verhaal())
+    End Sub
+End Class
+
+Public Class Vensters
+    <Fact>
+    Public Sub HuisstijlKiestDeBewaardeLettertypes()
+        Beantwoorden(Sub() AddIn())
+        Dim fonts = Enumerable.Range(1, App.FontNames.Count).Select(Function(i) App.FontNames(i)).OrderBy(Function(n) n).ToList()
+        Velvoto.MySettings.Default.DefaultTekstlettertype = fonts.Last()
+        Velvoto.MySettings.Default.DefaultTitellettertype = fonts(fonts.Count \ 2)
+        Dim v As New Velvoto.HuisstijlVenster
+        v.Show()
+        Try
+            Assert.Equal(fonts.Last(), v.TekstComboBox.SelectedItem)
+            Assert.Equal(fonts(fonts.Count \ 2), v.TitelComboBox.SelectedItem)
+        Finally
+            v.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SchandpaalOpentZonderAdNrEnHoudtOnvolledigeInvoer()
+        Beantwoorden(Sub() AddIn())
+        Velvoto.MySettings.Default.AdNr = 0
+        Dim v As New Velvoto.SchandpaalVenster
+        ' The registration question cancelled: the window opens all the same.
+        Assert.Equal({"Registratie Wat is je AD-nr?"}, Beantwoorden(Sub() v.Show(), DialogResult.Cancel))
+        Try
+            Assert.True(v.Visible)
+            v.FoutTextBox.Text = "fout"
+            v.VerbeteringTextBox.Text = "verbetering"
+            ' No title, then no correction either: the message each time, and the input stays.
+            Assert.Equal({"De gegevens zijn onvolledig of onjuist."}, Beantwoorden(Sub() v.OpslaanButton.PerformClick(), DialogResult.OK))
+            Assert.True(v.Visible)
+            Assert.Equal("verbetering", v.VerbeteringTextBox.Text)
+            v.VerbeteringTextBox.Text = ""
+            Assert.Equal({"De gegevens zijn onvolledig of onjuist."}, Beantwoorden(Sub() v.OpslaanButton.PerformClick(), DialogResult.OK))
+            Assert.Equal("fout", v.FoutTextBox.Text)
+        Finally
+            v.Close()
+        End Try
     End Sub
 End Class
