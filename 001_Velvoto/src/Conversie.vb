@@ -210,9 +210,9 @@ Public Class Conversie
                 ' -ing becomes -en and -atie becomes -eren. Example: "de verwerking van gegevens"
                 ' becomes "gegevens verwerken".
                 If Right(werkwoord, 3) = "ing" Then
-                    werkwoord = Replace(werkwoord, "ing", "en")
+                    werkwoord = Left(werkwoord, Len(werkwoord) - 3) & "en"
                 ElseIf Right(werkwoord, 4) = "atie" Then
-                    werkwoord = Replace(werkwoord, "atie", "eren")
+                    werkwoord = Left(werkwoord, Len(werkwoord) - 4) & "eren"
                 End If
                 geconverteerdeNominalisering += " " & werkwoord
             Next

@@ -540,7 +540,9 @@ Public Class Vervanging
 
         'Bouw de tekst van de te vervangen string op
         If MetBegingrensParam Then way.Append("<")
-        way.Append(WoordParam)
+        ' Word's wildcard search always matches case, so without case sensitivity each letter is
+        ' searched in both cases. Example: "ivm" becomes "[iI][vV][mM]".
+        way.Append(If(IsHoofdlettergevoeligParam, WoordParam, String.Concat(WoordParam.Select(Function(c) If(Char.IsLetter(c), "[" & Char.ToLower(c) & Char.ToUpper(c) & "]", CStr(c))))))
         If MetEindgrensParam Then way.Append(">")
 
         'Initialisatie en resetten

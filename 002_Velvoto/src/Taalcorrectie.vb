@@ -115,7 +115,7 @@ Module Taalcorrectie
                 ' collapses the double space.
                 aangepasteBestandsnaam = Replace(bestandsnaam, "!!!", "oké ")
             ElseIf InStr(bestandsnaam, "ngl ") = 1 Then
-                aangepasteBestandsnaam = bestandsnaam.Replace("ngl", "oké").Replace("!!! ", "")
+                aangepasteBestandsnaam = Replace(bestandsnaam, "ngl", "oké", 1, 1).Replace("!!! ", "")
             Else
                 If Not InStr(bestandsnaam, "oké") > 0 Then
                     aangepasteBestandsnaam = "oké " + bestandsnaam

@@ -38,7 +38,8 @@ Module BestandsEigenschap
 
     Sub TrefwoordToevoegen(ByVal WoordParam As String)
         doc = Globals.ThisAddIn.Application.ActiveDocument
-        If doc.BuiltInDocumentProperties(Word.WdBuiltInProperty.wdPropertyKeywords).value.ToString() <> String.Empty Then
+        ' CStr gives Nothing for a property with no value yet, which equals String.Empty.
+        If CStr(doc.BuiltInDocumentProperties(Word.WdBuiltInProperty.wdPropertyKeywords).value) <> String.Empty Then
             ' Keywords are separated by "; ".
             doc.BuiltInDocumentProperties(Word.WdBuiltInProperty.wdPropertyKeywords).value &= "; " & WoordParam
         Else

@@ -31,9 +31,9 @@ Module Foutlogger
                 .WriteLine("------------------------")
                 .WriteLine(String.Format("Type exception:{0}{1}", vbTab, FoutParam.GetType().ToString()))
                 .WriteLine(String.Format("Message:{0}{1}", vbTab, FoutParam.Message.ToString()))
-                .WriteLine(String.Format("Stacktrace:{0}{1}", vbTab, FoutParam.StackTrace.ToString()))
-                .WriteLine(String.Format("TargetSite:{0}{1}", vbTab, FoutParam.TargetSite.Name))
-                .WriteLine(String.Format("Source:{0}{1}", vbTab, FoutParam.Source.ToString()))
+                .WriteLine(String.Format("Stacktrace:{0}{1}", vbTab, FoutParam.StackTrace))
+                .WriteLine(String.Format("TargetSite:{0}{1}", vbTab, FoutParam.TargetSite?.Name))
+                .WriteLine(String.Format("Source:{0}{1}", vbTab, FoutParam.Source))
                 .WriteLine("------------------------")
                 ' Only the first inner exception is written; deeper nesting is not walked.
                 If Not FoutParam.InnerException Is Nothing Then
@@ -43,8 +43,8 @@ Module Foutlogger
 
                     .WriteLine(String.Format("InnerException:{0}{1}", vbTab, FoutParam.InnerException.ToString()))
                     .WriteLine(String.Format("InnerExceptionMessage:{0}{1}", vbTab, FoutParam.InnerException.Message.ToString()))
-                    .WriteLine(String.Format("InnerException StackTrace:{0}{1}", vbTab, FoutParam.InnerException.StackTrace.ToString()))
-                    .WriteLine(String.Format("InnerException TargetSite:{0}{1}", vbTab, FoutParam.InnerException.TargetSite.ToString()))
+                    .WriteLine(String.Format("InnerException StackTrace:{0}{1}", vbTab, FoutParam.InnerException.StackTrace))
+                    .WriteLine(String.Format("InnerException TargetSite:{0}{1}", vbTab, FoutParam.InnerException.TargetSite?.ToString()))
                     .WriteLine("------------------------")
 
                 End If

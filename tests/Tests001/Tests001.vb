@@ -357,11 +357,11 @@ Public Class Eindredactie
 
     <Fact>
     Public Sub RegelsMetOptiesEnWoordgrenzen()
-        Openen("Dit gaat middels mail. Tussenmiddelsen blijft. Het kan alsook dat.")
+        Openen("Dit gaat middels mail. Tussenmiddelsen blijft. Het kan alsook dat. Ivm de kosten.")
         Dim getoond = Klik("EindredactieButton",
                            Met(Of Velvoto.VervangMetOptiesVenster)(Sub(d) d.Optie2RadioButton.Checked = True), DialogResult.Ignore,
                            DialogResult.OK, DialogResult.No, DialogResult.OK)
-        Assert.Equal("Dit gaat via mail. Tussenmiddelsen blijft. Het kan alsook dat." & vbCr, Verhaal())
+        Assert.Equal("Dit gaat via mail. Tussenmiddelsen blijft. Het kan alsook dat. In verband met de kosten." & vbCr, Verhaal())
         Assert.Contains("Vervang 'middels'", getoond(0))
         Assert.Contains("Vervang 'alsook'", getoond(1))
     End Sub

@@ -216,3 +216,25 @@ Public Class Vensters
         End Try
     End Sub
 End Class
+
+''' <summary>003's modules that every job leans on: the error log and the document properties.</summary>
+Public Class Modules
+    <Fact>
+    Public Sub OokEenNooitGegooideFoutWordtGelogd()
+        Dim pad = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Chiroredactie\foutlog.txt"
+        Velvoto.Foutlogger.Loggen(New InvalidOperationException("nooit gegooid", New Exception("ook niet")))
+        Dim log = IO.File.ReadAllText(pad)
+        Assert.Contains("Message:" & vbTab & "nooit gegooid", log)
+        Assert.Contains("InnerExceptionMessage:" & vbTab & "ook niet", log)
+    End Sub
+
+    <Fact>
+    Public Sub TrefwoordenOokZonderEerdereWaarde()
+        AddIn()
+        Openen("Tekst.")
+        App.ActiveDocument.BuiltInDocumentProperties(Word.WdBuiltInProperty.wdPropertyKeywords).Value = Nothing
+        Velvoto.BestandsEigenschap.TrefwoordToevoegen("kamp")
+        Velvoto.BestandsEigenschap.TrefwoordToevoegen("tocht")
+        Assert.Equal("kamp; tocht", CStr(App.ActiveDocument.BuiltInDocumentProperties(Word.WdBuiltInProperty.wdPropertyKeywords).Value))
+    End Sub
+End Class
