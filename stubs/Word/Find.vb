@@ -141,7 +141,8 @@ Namespace Microsoft.Office.Interop.Word
             Dim mode = If(Replace Is Nothing, WdReplace.wdReplaceNone, CType(Replace, WdReplace))
 
             Dim doc = Target.Document, story = doc.StoryText()
-            Dim rx = Pattern(Text, Me.MatchWildcards, Me.MatchCase, Me.MatchWholeWord)
+            ' A Text set to Nothing searches as "", as COM hands Word an empty string.
+            Dim rx = Pattern(If(Text, ""), Me.MatchWildcards, Me.MatchCase, Me.MatchWholeWord)
             Dim a = Target.Start, b = Target.End, wraps = Me.Wrap = WdFindWrap.wdFindContinue
             If mode = WdReplace.wdReplaceAll Then
                 Dim lo = If(wraps, 0, a), hi = If(wraps OrElse a = b, story.Length, b)

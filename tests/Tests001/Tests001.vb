@@ -276,6 +276,8 @@ Public Class Vervangen
         Openen("Kamp is fijn.")
         Klik("VervangButton", DialogResult.Cancel)
         Assert.Equal("Kamp is fijn." & vbCr, Verhaal())
+        Klik("VervangMetOptiesButton", DialogResult.Cancel)
+        Assert.Equal("Kamp is fijn." & vbCr, Verhaal())
     End Sub
 
     <Fact>
