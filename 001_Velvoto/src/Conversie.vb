@@ -116,21 +116,16 @@ Public Class Conversie
 
     ' Kader omzetten naar layoutcodes
     Public Sub KaderConverteren()
-        ' One more than the frame's paragraphs: the MoveDown below steps one less, from the start
-        ' of the first paragraph to the line after the frame.
-        Dim aantalParagrafen As Integer = selectie.Paragraphs.Count + 1
-        ' A one-paragraph frame is counted as two, so the MoveDown step is at least one paragraph
-        ' and the closing code is not typed straight after the opening one.
-        If aantalParagrafen = 1 Then
-            aantalParagrafen = 2
-        End If
+        Dim aantalParagrafen As Integer = selectie.Paragraphs.Count
 
         ' The table and borders are removed first, so the codes are typed into plain text rather
         ' than into a cell.
         KaderVerwijderen(Word.WdTableFieldSeparator.wdSeparateByParagraphs)
         selectie.StartOf()
         CodeInvoegen("kader", True)
-        selectie.MoveDown(Word.WdUnits.wdParagraph, aantalParagrafen - 1)
+        ' The cursor is at the start of the frame's first paragraph; one step per paragraph lands
+        ' on the line after the frame.
+        selectie.MoveDown(Word.WdUnits.wdParagraph, aantalParagrafen)
         CodeInvoegen("/kader", True)
     End Sub
 
