@@ -592,7 +592,7 @@ Partial Public Class EindredactieRibbon
         If Not IO.File.Exists(IO.Path.Combine(instellingenfolderpad, "Chiroredactie.dic")) Then
 
             'Waarschuwingsbericht
-            MessageBox.Show(My.Resources.Resources.OntbrekendeOntwikkelaarsbestandenWaarschuwingString, My.Resources.Resources.FoutString, MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+            MessageBox.Show(My.Resources.OntbrekendeOntwikkelaarsbestandenWaarschuwingString, My.Resources.FoutString, MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
 
         End If
 
@@ -700,8 +700,8 @@ Partial Public Class EindredactieRibbon
         Cursor.Current = Cursors.WaitCursor
         ' A new, non-modal window is created on every click, so repeated clicks open several count
         ' windows.
-        Dim locttelling As New WoordentellingVenster
-        locttelling.Show()
+        Dim TellenVenster As New WoordentellingVenster
+        TellenVenster.Show()
         Cursor.Current = Cursors.Default
     End Sub
 
@@ -911,7 +911,7 @@ Partial Public Class EindredactieRibbon
         Catch ex As Exception
             Foutlogger.Loggen(ex)
             ' Shows only the exception text, without the title or icon the other handlers use.
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
