@@ -15,10 +15,7 @@ Module BestandsEigenschap
                 Else
                     BoodschapParam = String.Format("{0}, op {1} om {2}", BoodschapParam, DateTime.Now.ToShortDateString, DateTime.Now.ToShortTimeString)
                 End If
-                ' Late-bound access lets the existing value be read, concatenated with & and
-                ' written back in one step.
-                Dim value As Object = doc.BuiltInDocumentProperties
-                value(Word.WdBuiltInProperty.wdPropertyComments).value = value(Word.WdBuiltInProperty.wdPropertyComments).value & BoodschapParam
+                .Item(Word.WdBuiltInProperty.wdPropertyComments).Value &= BoodschapParam
             Else
                 ' No value yet, so the stamped remark becomes the whole comment.
                 BoodschapParam = String.Format("{0}, op {1} om {2}", BoodschapParam, DateTime.Now.ToShortDateString, DateTime.Now.ToShortTimeString)
@@ -43,8 +40,7 @@ Module BestandsEigenschap
             ' Keywords are separated by "; ", and the first is written alone with no separator. CStr
             ' gives Nothing for a property with no value yet, which equals String.Empty.
             If CStr(.Item(Word.WdBuiltInProperty.wdPropertyKeywords).value) <> String.Empty Then
-                Dim value As Object = doc.BuiltInDocumentProperties
-                value(Word.WdBuiltInProperty.wdPropertyKeywords).value = value(Word.WdBuiltInProperty.wdPropertyKeywords).value & "; " & WoordParam
+                .Item(Word.WdBuiltInProperty.wdPropertyKeywords).value &= "; " & WoordParam
             Else
                 doc.BuiltInDocumentProperties(Word.WdBuiltInProperty.wdPropertyKeywords).value = WoordParam
             End If
