@@ -2,18 +2,17 @@ Public Class HuisstijlVenster
 
     Private Sub HuisstijlVenster_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim BeschikbareLettertypes As New List(Of String)
-        Dim Teller As Integer = 1
         Dim intX As Short
 
         ' Word's FontNames collection is indexed from 1, not 0.
-        For intX = Teller To Globals.ThisAddIn.Application.FontNames.Count
+        For intX = 1 To Globals.ThisAddIn.Application.FontNames.Count
             BeschikbareLettertypes.Add(Globals.ThisAddIn.Application.FontNames(intX).ToString)
         Next intX
         BeschikbareLettertypes.Sort()
         ' Separate arrays keep the combo boxes on separate binding positions; one shared source
         ' would make both show the same font.
-        Dim lijst_titel() As String = CType(Array.CreateInstance(GetType(String), BeschikbareLettertypes.Count), String())
-        Dim lijst_tekst() As String = CType(Array.CreateInstance(GetType(String), BeschikbareLettertypes.Count), String())
+        Dim lijst_titel(BeschikbareLettertypes.Count - 1) As String
+        Dim lijst_tekst(BeschikbareLettertypes.Count - 1) As String
         BeschikbareLettertypes.CopyTo(lijst_titel)
         BeschikbareLettertypes.CopyTo(lijst_tekst)
         TekstComboBox.DataSource = lijst_tekst
