@@ -360,7 +360,7 @@ Public Class EindredactieRibbon
             conv.AanwijzingInvoegen(tekst)
         Catch ex As Exception
             Foutlogger.Loggen(ex)
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 

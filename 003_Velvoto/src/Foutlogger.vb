@@ -30,7 +30,7 @@ Module Foutlogger
                 .WriteLine("Exception zelf")
                 .WriteLine("------------------------")
                 .WriteLine(String.Format("Type exception:{0}{1}", vbTab, FoutParam.GetType().ToString()))
-                .WriteLine(String.Format("Message:{0}{1}", vbTab, FoutParam.Message.ToString()))
+                .WriteLine(String.Format("Message:{0}{1}", vbTab, FoutParam.Message))
                 .WriteLine(String.Format("Stacktrace:{0}{1}", vbTab, FoutParam.StackTrace))
                 .WriteLine(String.Format("TargetSite:{0}{1}", vbTab, FoutParam.TargetSite?.Name))
                 .WriteLine(String.Format("Source:{0}{1}", vbTab, FoutParam.Source))
@@ -42,7 +42,7 @@ Module Foutlogger
                     .WriteLine("------------------------")
 
                     .WriteLine(String.Format("InnerException:{0}{1}", vbTab, FoutParam.InnerException.ToString()))
-                    .WriteLine(String.Format("InnerExceptionMessage:{0}{1}", vbTab, FoutParam.InnerException.Message.ToString()))
+                    .WriteLine(String.Format("InnerExceptionMessage:{0}{1}", vbTab, FoutParam.InnerException.Message))
                     .WriteLine(String.Format("InnerException StackTrace:{0}{1}", vbTab, FoutParam.InnerException.StackTrace))
                     .WriteLine(String.Format("InnerException TargetSite:{0}{1}", vbTab, FoutParam.InnerException.TargetSite?.ToString()))
                     .WriteLine("------------------------")

@@ -77,12 +77,12 @@ Public Class Vervanging
         'en het resultaat ondervervangen.
         While selectie.Find.Found
             If IsHoofdlettergevoeligParam Then
-                selectie.Text = Replace(selectie.Text, WoordParam, NieuwWoordParam).ToString()
+                selectie.Text = Replace(selectie.Text, WoordParam, NieuwWoordParam)
             Else 'Weten of normaal of hoofdletters
                 GevondenCase = selectie.Range.Case
                 ' Both sides are lowercased so Replace finds the word whatever its case. The
                 ' original case is then reapplied from GevondenCase.
-                selectie.Text = Replace(selectie.Text.ToLower(), WoordParam.ToLower(), NieuwWoordParam).ToString()
+                selectie.Text = Replace(selectie.Text.ToLower(), WoordParam.ToLower(), NieuwWoordParam)
                 ' Setting wdToggleCase would flip every letter, so that value is never written
                 ' back. Example: a found "KAAS" reads as upper case, becomes "brood", and is
                 ' restored to "BROOD".
@@ -507,10 +507,10 @@ Public Class Vervanging
         'en het resultaat ondervervangen.
         While selectie.Find.Found
             If IsHoofdlettergevoeligParam Then
-                selectie.Text = Replace(selectie.Text, WoordParam, NieuwWoordParam).ToString()
+                selectie.Text = Replace(selectie.Text, WoordParam, NieuwWoordParam)
             Else 'Weten of normaal of hoofdletters
                 GevondenCase = selectie.Range.Case
-                selectie.Text = Replace(selectie.Text.ToLower(), WoordParam.ToLower(), NieuwWoordParam).ToString()
+                selectie.Text = Replace(selectie.Text.ToLower(), WoordParam.ToLower(), NieuwWoordParam)
                 If GevondenCase <> Word.WdCharacterCase.wdToggleCase Then
                     selectie.Range.Case = GevondenCase
                 Else
