@@ -252,14 +252,14 @@ Public Class EindredactieRibbon
             If vervangstringvenster.BevestigingCheckBox.Checked = True Then
             End If
         End If
-        If vervangstringvenster Is Nothing = False Then
+        If vervangstringvenster IsNot Nothing Then
             vervangstringvenster.Close()
         End If
     End Sub
     Private Sub VervangMetOptiesButton_Click(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles VervangMetOptiesButton.Click
         Dim vervangstringvenster As New VervangMetOptiesVenster
         vervangstringvenster.VervangingenUitvoeren()
-        If vervangstringvenster Is Nothing = False Then
+        If vervangstringvenster IsNot Nothing Then
             vervangstringvenster.Close()
         End If
     End Sub
@@ -497,10 +497,7 @@ Public Class EindredactieRibbon
         System.Windows.Forms.Cursor.Current = Cursors.Default
     End Sub
 
-    ''' <summary>
-    ''' Wired to HuisstijlButton through the Handles clause, not through the method name.
-    ''' </summary>
-    Private Sub Button3_Click_1(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles HuisstijlButton.Click
+    Private Sub HuisstijlButton_Click(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles HuisstijlButton.Click
         Dim hv As New HuisstijlVenster
         hv.Show()
     End Sub
