@@ -11,12 +11,12 @@ Imports System.Xml
 Module Eindredactie
     Private Const AUTOMATISCHE_EINDREDACTIE_VOLTOOID As String = "Automatische eindredactie voltooid"
     Private Const EINDREDACTIE_VOLTOOID As String = "Eindredactie voltooid"
-    Private Dim vervangForm As VervangMetOptiesVenster
-    Private Dim verv As Vervanging
-    Private Dim selectie As Word.Selection
-    Private Dim doc As Word.Document
+    Private vervangForm As VervangMetOptiesVenster
+    Private verv As Vervanging
+    Private selectie As Word.Selection
+    Private doc As Word.Document
     Private ReadOnly xdoc As New XmlDocument
-    Private Dim comments As String = String.Empty
+    Private comments As String = String.Empty
 
     Public Sub Uitvoeren()
         WeergaveRegelen()
@@ -191,9 +191,7 @@ Module Eindredactie
             doc.Close()
 
             ' Equal names mean SaveAs overwrote the same file, which must not be deleted.
-            Dim check As Boolean = (filename = nieuwenaam)
-
-            If Not check Then
+            If filename <> nieuwenaam Then
                 Try
                     ' After SaveAs and Close the old file is no longer open in Word.
                     File.Delete(Path.Combine(pad, filename))
@@ -261,7 +259,7 @@ Module Eindredactie
 
         doc = Globals.ThisAddIn.Application.ActiveDocument
 
-        Dim dcol As DataRow
+        Dim rij As DataRow
         Dim i As Integer
         For i = 1 To doc.Words.Count
             ' Lower-cased so "Artikel" and "artikel" share one row.
@@ -275,10 +273,10 @@ Module Eindredactie
                 ' DataTable.Select filter syntax escapes a single quote by doubling it.
                 Dim result() As DataRow = dt.Select(String.Format("Woord = '{0}'", Replace(woord, "'", "''")))
                 If result.Length = 0 Then
-                    dcol = dt.NewRow()
-                    dcol.Item("Woord") = woord
-                    dcol.Item("Aantal") = 1
-                    dt.Rows.Add(dcol)
+                    rij = dt.NewRow()
+                    rij.Item("Woord") = woord
+                    rij.Item("Aantal") = 1
+                    dt.Rows.Add(rij)
                 Else
                     result(0).Item("Aantal") = CType(result(0).Item("Aantal"), Integer) + 1
                 End If
@@ -438,13 +436,13 @@ Module Eindredactie
         End With
         While selectie.Find.Found
             Try
-                Dim vwz As Conversie = New Conversie
+                Dim conv As Conversie = New Conversie
                 Dim uitlegUri As Uri = Nothing
                 If Uri.TryCreate(UitlegUrlParam, UriKind.Absolute, uitlegUri) Then
-                    vwz.OpmerkingInvoegen(OpmerkingParam, uitlegUri)
+                    conv.OpmerkingInvoegen(OpmerkingParam, uitlegUri)
                 Else
                     uitlegUri = Nothing
-                    vwz.OpmerkingInvoegen(OpmerkingParam, Nothing)
+                    conv.OpmerkingInvoegen(OpmerkingParam, Nothing)
                 End If
                 ' Moves the selection on before searching again, so the next search starts past
                 ' this hit.
@@ -501,13 +499,13 @@ Module Eindredactie
                 ' can get several.
                 If CombinatiewoordenParam.Contains(woord) Then
                     Try
-                        Dim vwz As Conversie = New Conversie
+                        Dim conv As Conversie = New Conversie
                         Dim uitlegUri As Uri = Nothing
                         If Uri.TryCreate(UitlegUrlParam, UriKind.Absolute, uitlegUri) Then
-                            vwz.OpmerkingInvoegen(OpmerkingParam, uitlegUri)
+                            conv.OpmerkingInvoegen(OpmerkingParam, uitlegUri)
                         Else
                             uitlegUri = Nothing
-                            vwz.OpmerkingInvoegen(OpmerkingParam, Nothing)
+                            conv.OpmerkingInvoegen(OpmerkingParam, Nothing)
                         End If
                     Catch ex As Exception
                         MessageBox.Show(ex.Message, My.Resources.FoutString, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
