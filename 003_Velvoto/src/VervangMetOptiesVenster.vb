@@ -27,20 +27,20 @@ Public Partial Class VervangMetOptiesVenster
         ' Dit aanroep is vereist door de Windows Form Designer.
         InitializeComponent()
 
-        Dim InstellingenVervangMetOptiesVenster As New InstellingenVervangMetOptiesVenster
-        Dim result As DialogResult = InstellingenVervangMetOptiesVenster.ShowDialog()
+        Dim instellingenVenster As New InstellingenVervangMetOptiesVenster
+        Dim result As DialogResult = instellingenVenster.ShowDialog()
 
         ' Only OK fills the fields. Both bound flags stay False on this path, because only the
         ' other constructor sets them.
         If (result = DialogResult.OK) Then
-            Me.mZoekterm = InstellingenVervangMetOptiesVenster.ZoekwoordTextBox.Text
-            Me.mOptie1 = InstellingenVervangMetOptiesVenster.Vervangwoord1TextBox.Text
-            Me.mOptie2 = InstellingenVervangMetOptiesVenster.Vervangwoord2TextBox.Text
-            Me.mOptie3 = InstellingenVervangMetOptiesVenster.Vervangwoord3TextBox.Text
+            Me.mZoekterm = instellingenVenster.ZoekwoordTextBox.Text
+            Me.mOptie1 = instellingenVenster.Vervangwoord1TextBox.Text
+            Me.mOptie2 = instellingenVenster.Vervangwoord2TextBox.Text
+            Me.mOptie3 = instellingenVenster.Vervangwoord3TextBox.Text
             Me.mUitleg = String.Empty
             VensterInitialiseren()
         End If
-        InstellingenVervangMetOptiesVenster.Dispose()
+        instellingenVenster.Dispose()
 
     End Sub
 
@@ -112,45 +112,43 @@ Public Partial Class VervangMetOptiesVenster
             .Execute()
         End With
         Dim result As DialogResult
-        With Me
-            Do While selectie.Find.Found  'Zolang een nieuwe vervanging kan worden uitgevoerd
-                ' The same form is shown again for each match. A modal form is not disposed when
-                ' it closes, so it can be reopened.
-                result = Me.ShowDialog()
-                If result = Windows.Forms.DialogResult.OK Then
-                    If CustomOptieRadioButton.Checked Then
-                        verb.SelectieVervangen(CustomVervangingTextBox.Text)
-                        ' Cleared and unchecked so the typed text is not offered again for the next
-                        ' match.
-                        CustomVervangingTextBox.Text = String.Empty
-                        CustomOptieRadioButton.Checked = False
-                        ' Moving right collapses the selection past the replaced text, so the next
-                        ' search starts after it and does not match inside the new text.
-                        selectie.MoveRight(Word.WdUnits.wdCharacter, 1)
-                    ElseIf Optie1RadioButton.Checked Then
-                        verb.SelectieVervangen(Optie1RadioButton.Text)
-                        selectie.MoveRight(Word.WdUnits.wdCharacter, 1)
-                    ElseIf Optie2RadioButton.Checked Then
-                        verb.SelectieVervangen(Optie2RadioButton.Text)
-                        selectie.MoveRight(Word.WdUnits.wdCharacter, 1)
-                    ElseIf Optie3RadioButton.Checked Then
-                        verb.SelectieVervangen(Optie3RadioButton.Text)
-                        selectie.MoveRight(Word.WdUnits.wdCharacter, 1)
-                    Else
-                        MessageBox.Show("Je hebt geen keuze gemaakt.", My.Resources.FoutString, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
-                        ' Collapses the selection to the start of the match, so the next
-                        ' Find.Execute finds the same match again and the dialog asks once more.
-                        selectie.MoveLeft(Word.WdUnits.wdCharacter, 1)
-                    End If
-                ElseIf result = Windows.Forms.DialogResult.Ignore Then
+        Do While selectie.Find.Found  'Zolang een nieuwe vervanging kan worden uitgevoerd
+            ' The same form is shown again for each match. A modal form is not disposed when
+            ' it closes, so it can be reopened.
+            result = Me.ShowDialog()
+            If result = Windows.Forms.DialogResult.OK Then
+                If CustomOptieRadioButton.Checked Then
+                    verb.SelectieVervangen(CustomVervangingTextBox.Text)
+                    ' Cleared and unchecked so the typed text is not offered again for the next
+                    ' match.
+                    CustomVervangingTextBox.Text = String.Empty
+                    CustomOptieRadioButton.Checked = False
+                    ' Moving right collapses the selection past the replaced text, so the next
+                    ' search starts after it and does not match inside the new text.
                     selectie.MoveRight(Word.WdUnits.wdCharacter, 1)
-                ElseIf result = Windows.Forms.DialogResult.Abort OrElse result = Windows.Forms.DialogResult.Cancel Then
-                    ' Stop, or the window closed: stops at once. Remaining matches are left unchanged.
-                    Return
+                ElseIf Optie1RadioButton.Checked Then
+                    verb.SelectieVervangen(Optie1RadioButton.Text)
+                    selectie.MoveRight(Word.WdUnits.wdCharacter, 1)
+                ElseIf Optie2RadioButton.Checked Then
+                    verb.SelectieVervangen(Optie2RadioButton.Text)
+                    selectie.MoveRight(Word.WdUnits.wdCharacter, 1)
+                ElseIf Optie3RadioButton.Checked Then
+                    verb.SelectieVervangen(Optie3RadioButton.Text)
+                    selectie.MoveRight(Word.WdUnits.wdCharacter, 1)
+                Else
+                    MessageBox.Show("Je hebt geen keuze gemaakt.", My.Resources.FoutString, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+                    ' Collapses the selection to the start of the match, so the next
+                    ' Find.Execute finds the same match again and the dialog asks once more.
+                    selectie.MoveLeft(Word.WdUnits.wdCharacter, 1)
                 End If
-                selectie.Find.Execute()
-            Loop
-        End With
+            ElseIf result = Windows.Forms.DialogResult.Ignore Then
+                selectie.MoveRight(Word.WdUnits.wdCharacter, 1)
+            ElseIf result = Windows.Forms.DialogResult.Abort OrElse result = Windows.Forms.DialogResult.Cancel Then
+                ' Stop, or the window closed: stops at once. Remaining matches are left unchanged.
+                Return
+            End If
+            selectie.Find.Execute()
+        Loop
     End Sub
 
 #End Region 'Publieke methodes
