@@ -214,8 +214,8 @@ Public Class Conversie
         ' Zet oorzaken vooraan
         For Each woord As String In woorden
             If Right(woord, 2) = "en" AndAlso _
-               Left(woord, 2) <> "ge" AndAlso left(woord, 2) <> "be" AndAlso _
-               left(woord, 3) <> "ver" Then
+               Left(woord, 2) <> "ge" AndAlso Left(woord, 2) <> "be" AndAlso _
+               Left(woord, 3) <> "ver" Then
 
                 zin = zin & " " & woord
             End If
@@ -227,7 +227,7 @@ Public Class Conversie
                Right(woord, 1) <> "t" AndAlso _
                Right(woord, 1) <> "d" Then
 
-               zin = woord & " " & zin
+                zin = woord & " " & zin
             End If
         Next
 
@@ -235,8 +235,8 @@ Public Class Conversie
         For Each woord As String In woorden
             If Right(woord, 1) = "t" Or Right(woord, 1) = "d" Or _
                (Right(woord, 2) = "en" And _
-                (Left(woord, 2) = "ge" Or left(woord, 3) = "ver" Or _
-                 left(woord, 2) = "be")) Then
+                (Left(woord, 2) = "ge" Or Left(woord, 3) = "ver" Or _
+                 Left(woord, 2) = "be")) Then
 
                 zin = zin & " " & woord
             End If

@@ -27,8 +27,8 @@ Module Taalcorrectie
         doc.TrackRevisions = True
         ' Only this rewording runs with revision tracking on, so it shows as a tracked change
         ' while the spacing does not.
-        Dim Vervanging As New Vervanging
-        Vervanging.MetJokertekensVervangen("Je verdeelt de groep in <*> ploegen", "Je verdeelt", "Verdeel")
+        Dim verv As New Vervanging
+        verv.MetJokertekensVervangen("Je verdeelt de groep in <*> ploegen", "Je verdeelt", "Verdeel")
         doc.TrackRevisions = False
 
         'Typografische spatiëring uitvoeren

@@ -29,7 +29,7 @@ Public Class WebOpzoeking
     Public Sub Uitvoeren()
         ' Any failure to start the browser shows a message instead of propagating.
         Try
-            Process.Start(url)
+            Process.Start(Url)
         Catch ex As Exception
             MessageBox.Show("Fout: geen internetverbinding of de browser start te traag op", My.Resources.FoutString, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         End Try
