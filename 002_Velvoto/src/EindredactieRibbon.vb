@@ -793,7 +793,7 @@ Partial Public Class EindredactieRibbon
         conv.WerkwoordgroepOrdenen()
     End Sub
 
-    Private Sub UitvoeringButton_Click(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles EindredactieButton.Click
+    Private Sub EindredactieButton_Click(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles EindredactieButton.Click
         Cursor.Current = Cursors.WaitCursor
 
         Try

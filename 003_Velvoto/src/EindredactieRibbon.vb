@@ -197,7 +197,7 @@ Public Class EindredactieRibbon
     ''' <summary>
     ''' Handles EindredactieButton, despite the method name.
     ''' </summary>
-    Private Sub UitvoeringButton_Click(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles EindredactieButton.Click
+    Private Sub EindredactieButton_Click(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles EindredactieButton.Click
         ' Errors are caught inside, so the cursor reset below is always reached.
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
         Try
