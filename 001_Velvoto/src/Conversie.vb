@@ -8,7 +8,7 @@ Public Class Conversie
         selectie = Globals.ThisAddIn.Application.Selection
         ' A trailing space is dropped from the selection so the closing code lands right after the
         ' last word rather than after the space.
-        If Right(selectie.Text, 1) = Chr(32) Or Right(selectie.Text, 1) = vbCrLf.ToString() Then
+        If Right(selectie.Text, 1) = Chr(32) Or Right(selectie.Text, 1) = vbCrLf Then
             selectie.MoveLeft(Unit:=Word.WdUnits.wdCharacter, Count:=1, Extend:=Word.WdMovementType.wdExtend)
         End If
         SelectieValideren()
@@ -16,7 +16,7 @@ Public Class Conversie
 
     ' Parametriseerbaar invoegen van aanwijzing
     Public Sub AanwijzingInvoegen(ByVal LayOutAanwijzingParam As String)
-        Dim HerbruikLayOutParam As Boolean
+        Dim isAparteRegel As Boolean
         Dim deltaKarakterPositie As Integer
 
         ' A selection ending in a paragraph mark and spanning several sentences keeps that mark
@@ -24,12 +24,12 @@ Public Class Conversie
         ' stay inline.
         If (Right(selectie.Text, 1) = Chr(10) Or Right(selectie.Text, 1) = Chr(13)) AndAlso
             selectie.Sentences.Count > 1 Then
-            HerbruikLayOutParam = 1
+            isAparteRegel = True
         Else
-            HerbruikLayOutParam = 0
+            isAparteRegel = False
         End If
 
-        If Not HerbruikLayOutParam Then
+        If Not isAparteRegel Then
             RegeleindeDeselecteren()
         End If
 
@@ -38,9 +38,9 @@ Public Class Conversie
         ' is typed before "a", three steps right land after "c".
         deltaKarakterPositie = selectie.Characters.Count
         selectie.MoveLeft(Unit:=Word.WdUnits.wdCharacter, Count:=1)
-        CodeInvoegen(LayOutAanwijzingParam, HerbruikLayOutParam)
+        CodeInvoegen(LayOutAanwijzingParam, isAparteRegel)
         selectie.MoveRight(Unit:=Word.WdUnits.wdCharacter, Count:=deltaKarakterPositie)
-        CodeInvoegen("einde " & LayOutAanwijzingParam, HerbruikLayOutParam)
+        CodeInvoegen("einde " & LayOutAanwijzingParam, isAparteRegel)
     End Sub
 
 
