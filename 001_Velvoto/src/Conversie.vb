@@ -154,7 +154,7 @@ Public Class Conversie
     ' Benoemen en bepunten van Nominaliseringen
     Public Sub NominaliseringOmzetten()
         Dim nominalisering As String(), BestaatUitRestZins As String
-        Dim isVanEerderGeselecteerd As Boolean
+        Dim isDoelzin As Boolean
         Dim geconverteerdeNominalisering As String = String.Empty
 
         ' The selection must contain " van"; this also covers " van ".
@@ -192,10 +192,10 @@ Public Class Conversie
                 BestaatUitRestZins = Mid(BestaatUitRestZins, 10)
                 ' "voor het"/"voor de" turn into a purpose clause. Example: "voor het schrijven
                 ' van de tekst" becomes "om de tekst te schrijven".
-                isVanEerderGeselecteerd = True
+                isDoelzin = True
             ElseIf LCase(Left(BestaatUitRestZins, 8)) = "voor de " Then
                 BestaatUitRestZins = Mid(BestaatUitRestZins, 9)
-                isVanEerderGeselecteerd = True
+                isDoelzin = True
             ElseIf LCase(Left(BestaatUitRestZins, 3)) = "de " Then
                 BestaatUitRestZins = Mid(BestaatUitRestZins, 4)
             End If
@@ -212,7 +212,7 @@ Public Class Conversie
                 geconverteerdeNominalisering += " " & werkwoord
             Next
 
-            If isVanEerderGeselecteerd Then
+            If isDoelzin Then
                 ' The word list starts with a space, so double spaces are collapsed.
                 selectie.Text = Replace("om " & RTrim(nominalisering(1)) & " te " & geconverteerdeNominalisering, "  ", " ")
             Else
@@ -261,8 +261,8 @@ Public Class Conversie
         ' Words are always prepended, so words placed in later passes end up earlier. The last
         ' auxiliary found ends up last.
         Dim Zinsdeel As String() = Split(selectie.Text, " ")
-        Dim LijnwerkwoordIndex, SrtWerkwd As String
-        LijnwerkwoordIndex = String.Empty
+        Dim geordendeWoorden, SrtWerkwd As String
+        geordendeWoorden = String.Empty
 
         For Each SrtWerkwd In Zinsdeel
             If SrtWerkwd = "zijn" OrElse
@@ -274,7 +274,7 @@ Public Class Conversie
                 SrtWerkwd = "heb" OrElse
                 SrtWerkwd = "hebt" OrElse
                 SrtWerkwd = "heeft" Then
-                LijnwerkwoordIndex = SrtWerkwd
+                geordendeWoorden = SrtWerkwd
             End If
         Next
 
@@ -292,7 +292,7 @@ Public Class Conversie
                 SrtWerkwd <> "heb" AndAlso
                 SrtWerkwd <> "hebt" AndAlso
                 SrtWerkwd <> "heeft" Then
-                LijnwerkwoordIndex = SrtWerkwd & " " & LijnwerkwoordIndex
+                geordendeWoorden = SrtWerkwd & " " & geordendeWoorden
             End If
         Next
 
@@ -307,7 +307,7 @@ Public Class Conversie
                 SrtWerkwd <> "heb" AndAlso
                 SrtWerkwd <> "hebt" AndAlso
                 SrtWerkwd <> "heeft" Then
-                LijnwerkwoordIndex = SrtWerkwd & " " & LijnwerkwoordIndex
+                geordendeWoorden = SrtWerkwd & " " & geordendeWoorden
             End If
         Next
 
@@ -315,20 +315,20 @@ Public Class Conversie
         For Each SrtWerkwd In Zinsdeel 'Volledig werkwoord na de rest
             ' This is a substring test, so a word contained in an already placed word counts as
             ' placed, e.g. "is" inside "gisteren".
-            If InStr(LijnwerkwoordIndex, SrtWerkwd) <= 0 Then
+            If InStr(geordendeWoorden, SrtWerkwd) <= 0 Then
                 If Right(SrtWerkwd, 1) = "t" Or
                     Right(SrtWerkwd, 1) = "d" Or
                     Right(SrtWerkwd, 2) = "en" And
                     (Left(SrtWerkwd, 2) = "ge" Or Left(SrtWerkwd, 3) = "ver") Or
                     Left(SrtWerkwd, 2) = "be" OrElse
-                    InStr(LijnwerkwoordIndex, SrtWerkwd) <= 0 Then
-                    LijnwerkwoordIndex = SrtWerkwd & " " & LijnwerkwoordIndex
+                    InStr(geordendeWoorden, SrtWerkwd) <= 0 Then
+                    geordendeWoorden = SrtWerkwd & " " & geordendeWoorden
                 End If
             End If
         Next
 
         ' Prepending leaves a trailing space and double spaces, which are removed here.
-        selectie.Text = Trim(Replace(LijnwerkwoordIndex, "  ", " "))
+        selectie.Text = Trim(Replace(geordendeWoorden, "  ", " "))
 
     End Sub
 
