@@ -60,14 +60,14 @@ Public Class Vervanging
 
             'Kijk eerst of het om hoofdletter sensitief zoeken gaat
             If IsHoofdlettergevoeligParam Then
-                selectie.Text = Replace(selectie.Text, WoordParam, NieuwWoordParam).ToString
+                selectie.Text = Replace(selectie.Text, WoordParam, NieuwWoordParam)
             Else
                 'Pas de elementaire vervanging toe. Deze gaat om de hoofdletter niet meer zoeken
                 huidigeCase = selectie.Range.Case
                 ' Both sides are lowered so the match is found whatever its case. The new word
                 ' is not lowered, so its own capitals go in as given before the case is
                 ' restored.
-                selectie.Text = Replace(selectie.Text.ToLower, WoordParam.ToLower, NieuwWoordParam).ToString
+                selectie.Text = Replace(selectie.Text.ToLower, WoordParam.ToLower, NieuwWoordParam)
 
                 'Reset de Case naar de oorspronkelijke waarde
                 If (huidigeCase <> Word.WdCharacterCase.wdToggleCase) Then selectie.Range.Case = huidigeCase
@@ -536,14 +536,14 @@ Public Class Vervanging
     Public Sub MetWoordgrensVervangen(ByVal WoordParam As String, ByVal NieuwWoordParam As String, ByVal MetBegingrensParam As Boolean, ByVal MetEindgrensParam As Boolean, Optional ByVal IsHoofdlettergevoeligParam As Boolean = False)
 
         'Resultaat opbouwen in string
-        Dim way As New StringBuilder
+        Dim zoekpatroon As New StringBuilder
 
         'Bouw de tekst van de te vervangen string op
-        If MetBegingrensParam Then way.Append("<")
+        If MetBegingrensParam Then zoekpatroon.Append("<")
         ' Word's wildcard search always matches case, so without case sensitivity each letter is
         ' searched in both cases. Example: "ivm" becomes "[iI][vV][mM]".
-        way.Append(If(IsHoofdlettergevoeligParam, WoordParam, String.Concat(WoordParam.Select(Function(c) If(Char.IsLetter(c), "[" & Char.ToLower(c) & Char.ToUpper(c) & "]", CStr(c))))))
-        If MetEindgrensParam Then way.Append(">")
+        zoekpatroon.Append(If(IsHoofdlettergevoeligParam, WoordParam, String.Concat(WoordParam.Select(Function(c) If(Char.IsLetter(c), "[" & Char.ToLower(c) & Char.ToUpper(c) & "]", CStr(c))))))
+        If MetEindgrensParam Then zoekpatroon.Append(">")
 
         'Initialisatie en resetten
         OpmaakVervangingResetten()
@@ -552,7 +552,7 @@ Public Class Vervanging
         With selectie.Find
             ' Wildcards are on, so special characters in WoordParam act as wildcards in the
             ' search. The Replace in the loop treats them as plain text.
-            .Text = way.ToString
+            .Text = zoekpatroon.ToString
             .Replacement.Text = NieuwWoordParam
             .MatchCase = IsHoofdlettergevoeligParam
             .MatchWildcards = True
@@ -569,11 +569,11 @@ Public Class Vervanging
 
             'Kijk eerst of het om hoofdletter sensitief zoeken gaat
             If IsHoofdlettergevoeligParam Then
-                selectie.Text = Replace(selectie.Text, WoordParam, NieuwWoordParam).ToString
+                selectie.Text = Replace(selectie.Text, WoordParam, NieuwWoordParam)
             Else
                 'Elementaire vervanging. Deze gaat om de hoofdletter niet meer zoeken
                 huidigeCase = selectie.Range.Case
-                selectie.Text = Replace(selectie.Text.ToLower, WoordParam.ToLower, NieuwWoordParam).ToString
+                selectie.Text = Replace(selectie.Text.ToLower, WoordParam.ToLower, NieuwWoordParam)
 
                 'Reset de Case naar de oorspronkelijke waarde
                 If (huidigeCase <> Word.WdCharacterCase.wdToggleCase) Then
