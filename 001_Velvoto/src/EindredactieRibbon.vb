@@ -153,11 +153,11 @@ Partial Public Class EindredactieRibbon
     End Sub
 
     Private Sub TeTenTerButton_Click(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles TeTenTerButton.Click
-        Dim Vensel As Word.Selection = Globals.ThisAddIn.Application.Selection
+        Dim Selectie As Word.Selection = Globals.ThisAddIn.Application.Selection
         ' The selection must start with "te", case-insensitive, which also admits "ten" and "ter",
         ' and must contain at least one space. For example, "ter plaatse" passes, but "te" on its
         ' own is rejected.
-        If Not (Microsoft.VisualBasic.Left(Vensel.Text.ToLower, 2) = "te" AndAlso InStr(Vensel.Text, " ") > 0) Then
+        If Not (Microsoft.VisualBasic.Left(Selectie.Text.ToLower, 2) = "te" AndAlso InStr(Selectie.Text, " ") > 0) Then
             MessageBox.Show(My.Resources.Resources.FragmentSelectieFoutString, My.Resources.FoutString, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
@@ -317,14 +317,14 @@ Partial Public Class EindredactieRibbon
 
     Private Sub VervangButton_Click(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles VervangButton.Click
         Dim InstellingenVervanging As New InstellingenVervangingVenster
-        Dim Zoekwnw As String
-        Dim Vervwnw As String
+        Dim Zoekwoord As String
+        Dim Vervangwoord As String
 
-        Dim vusel As New Vervanging
+        Dim verv As New Vervanging
 
         If InstellingenVervanging.ShowDialog() = DialogResult.OK Then
-            Zoekwnw = InstellingenVervanging.ZoekwoordTextBox.Text
-            Vervwnw = InstellingenVervanging.VervangwoordTextBox.Text
+            Zoekwoord = InstellingenVervanging.ZoekwoordTextBox.Text
+            Vervangwoord = InstellingenVervanging.VervangwoordTextBox.Text
             ' The dialog's Start button has already replaced (honouring its case and confirm options).
         End If
 
@@ -394,7 +394,7 @@ Partial Public Class EindredactieRibbon
         Catch ex As Exception
             Foutlogger.Loggen(ex)
 
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
