@@ -265,7 +265,7 @@ volgende:
             End Try
         End If
 
-        Return IO.Path.Combine(docfoldernaam, nieuwedocnaam).ToString()
+        Return IO.Path.Combine(docfoldernaam, nieuwedocnaam)
     End Function
 
     ''' <summary>
