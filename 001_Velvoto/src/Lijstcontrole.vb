@@ -9,11 +9,11 @@ Public Class Lijstcontrole
 
         Dim Selectie As Word.Selection = Globals.ThisAddIn.Application.Selection
 
-            ' Drops one trailing paragraph mark or space from the selection, so only the phrase
-            ' itself is compared and replaced. At most one character is removed.
-            If (Microsoft.VisualBasic.Right(Selectie.Text, 1) = vbCr) _
+        ' Drops one trailing paragraph mark or space from the selection, so only the phrase
+        ' itself is compared and replaced. At most one character is removed.
+        If (Microsoft.VisualBasic.Right(Selectie.Text, 1) = vbCr) _
             Or (Microsoft.VisualBasic.Right(Selectie.Text, 1) = Chr(32)) Then
-                Selectie.MoveLeft(Word.WdUnits.wdCharacter, 1, Word.WdMovementType.wdExtend)
+            Selectie.MoveLeft(Word.WdUnits.wdCharacter, 1, Word.WdMovementType.wdExtend)
         End If
 
 
