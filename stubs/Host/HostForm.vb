@@ -169,7 +169,7 @@ Public Class HostForm
         If inhoud.Length > 0 Then rtf.Append("}")
         Dim tabel = String.Concat(kleuren.Select(Function(k) String.Format("\red{0}\green{1}\blue{2};", k And 255, (k >> 8) And 255, (k >> 16) And 255)))
         tekst.Rtf = "{\rtf1\ansi{\fonttbl{\f0 " & tekst.Font.Name & ";}}{\colortbl;" & tabel & "}\f0\fs20 " & rtf.ToString() & "}"
-        Dim start = Math.Min(CInt(app.Selection.Start), tekst.TextLength)
-        tekst.Select(start, Math.Max(0, Math.Min(CInt(app.Selection.End), tekst.TextLength) - start))
+        Dim start = Math.Min(app.Selection.Start, tekst.TextLength)
+        tekst.Select(start, Math.Max(0, Math.Min(app.Selection.End, tekst.TextLength) - start))
     End Sub
 End Class

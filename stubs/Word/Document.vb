@@ -175,7 +175,8 @@ Namespace Microsoft.Office.Interop.Word
             Return l
         End Function
 
-        ' Replaces story chars [start, end) with text; see the contract in the Find helper's brief.
+        ' Replaces story chars [start, end) with text (Nothing as ""), keeps the closing paragraph mark and
+        ' moves the selection and the spans of hits, links, comments and tables along.
         Friend Sub ReplaceText(start As Integer, [end] As Integer, text As String)
             If text Is Nothing Then text = ""
             start = Math.Max(0, Math.Min(start, Txt.Length)) : [end] = Math.Max(start, Math.Min([end], Txt.Length))
