@@ -109,7 +109,7 @@ Public Class Conversies
         Selecteren("een slaapzak" & vbCr & "stevige schoenen" & vbCr)
         Klik("ConverteerOpsommingButton")
         Assert.Contains("Mee:" & vbCr & "<opsomming>" & vbCr & "- Een slaapzak" & vbCr & "- Stevige schoenen" & vbCr & "<einde opsomming>" & vbCr & "Einde", Verhaal())
-        Assert.Equal(Word.WdColor.wdColorRed, CType(Bereik("<einde opsomming>").Font.Color, Word.WdColor))
+        Assert.Equal(Word.WdColor.wdColorRed, Bereik("<einde opsomming>").Font.Color)
         Assert.Equal(0, App.ActiveDocument.Content.ListFormat.CountNumberedItems())
     End Sub
 
@@ -119,7 +119,7 @@ Public Class Conversies
         Selecteren("een slaapzak" & vbCr & "stevige schoenen" & vbCr)
         Klik("ConverteerNummeringButton")
         Assert.Contains("Mee:" & vbCr & "<opsomming>" & vbCr & "1." & vbTab & "Een slaapzak" & vbCr & "2." & vbTab & "Stevige schoenen" & vbCr & "<einde opsomming>" & vbCr & "Einde", Verhaal())
-        Assert.Equal(Word.WdColor.wdColorRed, CType(Bereik("<opsomming>").Font.Color, Word.WdColor))
+        Assert.Equal(Word.WdColor.wdColorRed, Bereik("<opsomming>").Font.Color)
     End Sub
 
     <Fact>
@@ -129,8 +129,8 @@ Public Class Conversies
         Dim getoond = Klik("CustomCodeButton", "nadruk")
         Assert.Contains("lay-outaanwijzing", getoond.Single())
         Assert.Contains("naar <nadruk>het kamp<einde nadruk> en", Verhaal())
-        Assert.Equal(Word.WdColor.wdColorRed, CType(Bereik("<einde nadruk>").Font.Color, Word.WdColor))
-        Assert.Equal(Word.WdColor.wdColorAutomatic, CType(Bereik("het kamp").Font.Color, Word.WdColor))
+        Assert.Equal(Word.WdColor.wdColorRed, Bereik("<einde nadruk>").Font.Color)
+        Assert.Equal(Word.WdColor.wdColorAutomatic, Bereik("het kamp").Font.Color)
         Selecteren("een zaklamp")
         Klik("CodeVetButton")
         Assert.Contains("breng <vet>een zaklamp<einde vet> mee", Verhaal())
