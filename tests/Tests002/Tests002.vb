@@ -133,7 +133,7 @@ Public Class Conversies
         Klik("ConverteerOpsommingButton")
         Assert.Equal("Mee:" & vbCr & "<opsomming>" & vbCr & "- Een slaapzak" & vbCr & "- Stevige schoenen" & vbCr & "<einde opsomming>" & vbCr & "Einde" & vbCr, Verhaal())
         Assert.Equal(0, App.ActiveDocument.Content.ListFormat.CountNumberedItems())
-        Assert.Equal(Word.WdColor.wdColorRed, CType(App.ActiveDocument.Range(5, 16).Font.Color, Word.WdColor))
+        Assert.Equal(Word.WdColor.wdColorRed, App.ActiveDocument.Range(5, 16).Font.Color)
     End Sub
 
     <Fact>
@@ -151,9 +151,9 @@ Public Class Conversies
         Selecteren("Weekend")
         Klik("CustomCodeButton", "titel")
         Assert.Equal("<titel>Weekend<einde titel> in Gent" & vbCr, Verhaal())
-        Assert.Equal(Word.WdColor.wdColorRed, CType(App.ActiveDocument.Range(0, 7).Font.Color, Word.WdColor))
-        Assert.Equal(Word.WdColor.wdColorAutomatic, CType(App.ActiveDocument.Range(7, 14).Font.Color, Word.WdColor))
-        Assert.Equal(Word.WdColor.wdColorRed, CType(App.ActiveDocument.Range(14, 27).Font.Color, Word.WdColor))
+        Assert.Equal(Word.WdColor.wdColorRed, App.ActiveDocument.Range(0, 7).Font.Color)
+        Assert.Equal(Word.WdColor.wdColorAutomatic, App.ActiveDocument.Range(7, 14).Font.Color)
+        Assert.Equal(Word.WdColor.wdColorRed, App.ActiveDocument.Range(14, 27).Font.Color)
         Selecteren("Gent")
         Klik("CodeVetButton")
         Assert.Equal("<titel>Weekend<einde titel> in <vet>Gent<einde vet>" & vbCr, Verhaal())
