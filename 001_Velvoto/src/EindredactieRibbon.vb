@@ -271,7 +271,7 @@ Partial Public Class EindredactieRibbon
     ''' The Handles clause binds this method to EindredactieButton, even though the method name does
     ''' not match the button.
     ''' </summary>
-    Private Sub UitvoeringButton_Click(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles EindredactieButton.Click
+    Private Sub EindredactieButton_Click(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles EindredactieButton.Click
         Cursor.Current = Cursors.WaitCursor
 
         Try
