@@ -669,7 +669,7 @@ volgende:
     Private Sub WoordZoekenEnOpmerkingToevoegen(ZoektermParam As String, OpmerkingParam As String, _
         MetWoordgrens As Boolean, MetHoofdletters As Boolean, Optional UitlegUrlParam As String = "")
         Dim co As Conversie
-        Dim uittegurl As Uri = Nothing
+        Dim uitlegUri As Uri = Nothing
 
         verv = New Vervanging
         selectie = Globals.ThisAddIn.Application.Selection
@@ -692,10 +692,10 @@ volgende:
                 co = New Conversie
                 ' An empty or relative URL fails TryCreate, and the comment is then added without
                 ' a URL.
-                If Uri.TryCreate(UitlegUrlParam, UriKind.Absolute, uittegurl) Then
-                    co.OpmerkingInvoegen(OpmerkingParam, uittegurl)
+                If Uri.TryCreate(UitlegUrlParam, UriKind.Absolute, uitlegUri) Then
+                    co.OpmerkingInvoegen(OpmerkingParam, uitlegUri)
                 Else
-                    uittegurl = Nothing
+                    uitlegUri = Nothing
                     co.OpmerkingInvoegen(OpmerkingParam, Nothing)
                 End If
 
@@ -720,7 +720,7 @@ volgende:
 
     Private Sub WoordcombinatieZoekenEnOpmerkingToevoegen(TriggerwoordParam As String, CombinatiewoordenParam As ArrayList, OpmerkingParam As String, Optional UitlegUrlParam As String = "")
         Dim co As Conversie
-        Dim uittegurl As Uri = Nothing
+        Dim uitlegUri As Uri = Nothing
 
         verv = New Vervanging
         selectie = Globals.ThisAddIn.Application.Selection
@@ -756,10 +756,10 @@ volgende:
                     Try
                         'Opmerking toevoegen
                         co = New Conversie
-                        If Uri.TryCreate(UitlegUrlParam, UriKind.Absolute, uittegurl) Then
-                            co.OpmerkingInvoegen(OpmerkingParam, uittegurl)
+                        If Uri.TryCreate(UitlegUrlParam, UriKind.Absolute, uitlegUri) Then
+                            co.OpmerkingInvoegen(OpmerkingParam, uitlegUri)
                         Else
-                            uittegurl = Nothing
+                            uitlegUri = Nothing
                             co.OpmerkingInvoegen(OpmerkingParam, Nothing)
                         End If
                     Catch ex As Exception
