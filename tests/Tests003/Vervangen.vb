@@ -28,6 +28,17 @@ Public Class Vervangen
                End Sub
     End Function
 
+    ''' <summary>Fills the replace-with-options settings (term, then the options in order) and clicks OK.</summary>
+    Friend Shared Function Opties(zoek As String, ParamArray woorden() As String) As Action(Of Form)
+        Return Sub(f)
+                   Veld(Of TextBox)(f, "ZoekwoordTextBox").Text = zoek
+                   For i = 0 To woorden.Length - 1
+                       Veld(Of TextBox)(f, "Vervangwoord" & (i + 1) & "TextBox").Text = woorden(i)
+                   Next
+                   f.DialogResult = DialogResult.OK
+               End Sub
+    End Function
+
     <Fact>
     Public Sub VervangVervangtElkVoorkomenEnHoudtDeHoofdletters()
         Openen("Kaas, kaas en KAAS. Kaasje.")
@@ -69,14 +80,7 @@ Public Class Vervangen
     <Fact>
     Public Sub VervangMetOptiesLaatPerTrefferKiezen()
         Openen("Gelieve te komen. Gelieve te bellen. Gelieve te schrijven. Gelieve niets. Gelieve x.")
-        Dim opties As Action(Of Form) =
-            Sub(f)
-                Veld(Of TextBox)(f, "ZoekwoordTextBox").Text = "gelieve"
-                Veld(Of TextBox)(f, "Vervangwoord1TextBox").Text = "graag"
-                Veld(Of TextBox)(f, "Vervangwoord2TextBox").Text = "wil je"
-                f.DialogResult = DialogResult.OK
-            End Sub
-        Dim getoond = Klik("VervangMetOptiesButton", opties, Kiezen("Optie2RadioButton"), Kiezen(Nothing, "best"),
+        Dim getoond = Klik("VervangMetOptiesButton", Opties("gelieve", "graag", "wil je"), Kiezen("Optie2RadioButton"), Kiezen(Nothing, "best"),
                            DialogResult.Ignore, Kiezen("Optie1RadioButton"), DialogResult.Abort)
         Assert.Equal(6, getoond.Count)
         Assert.Equal("Wil je te komen. Best te bellen. Gelieve te schrijven. Graag niets. Gelieve x." & vbCr, Verhaal())
@@ -87,13 +91,7 @@ Public Class Vervangen
         Openen("Gelieve hier en gelieve daar.")
         ' Wrap = wdFindContinue left over from an earlier search.
         App.Selection.Find.Wrap = Word.WdFindWrap.wdFindContinue
-        Dim opties As Action(Of Form) =
-            Sub(f)
-                Veld(Of TextBox)(f, "ZoekwoordTextBox").Text = "gelieve"
-                Veld(Of TextBox)(f, "Vervangwoord1TextBox").Text = "graag"
-                f.DialogResult = DialogResult.OK
-            End Sub
-        Dim getoond = Klik("VervangMetOptiesButton", opties, DialogResult.Ignore, DialogResult.OK, DialogResult.Abort)
+        Dim getoond = Klik("VervangMetOptiesButton", Opties("gelieve", "graag"), DialogResult.Ignore, DialogResult.OK, DialogResult.Abort)
         Assert.Equal(3, getoond.Count)
         Assert.Equal("Gelieve hier en graag daar." & vbCr, Verhaal())
     End Sub
@@ -101,15 +99,8 @@ Public Class Vervangen
     <Fact>
     Public Sub VervangMetOptiesVergeetDeEigenTekstEnStoptBijSluiten()
         Openen("Gelieve a. Gelieve b. Gelieve c.")
-        Dim opties As Action(Of Form) =
-            Sub(f)
-                Veld(Of TextBox)(f, "ZoekwoordTextBox").Text = "gelieve"
-                Veld(Of TextBox)(f, "Vervangwoord1TextBox").Text = "graag"
-                Veld(Of TextBox)(f, "Vervangwoord2TextBox").Text = "wil je"
-                f.DialogResult = DialogResult.OK
-            End Sub
         ' Own text for the first hit; OK on the second asks for a choice; the close box (Cancel) stops.
-        Dim getoond = Klik("VervangMetOptiesButton", opties, Kiezen(Nothing, "best"), DialogResult.OK, DialogResult.OK, DialogResult.Cancel, DialogResult.Abort)
+        Dim getoond = Klik("VervangMetOptiesButton", Opties("gelieve", "graag", "wil je"), Kiezen(Nothing, "best"), DialogResult.OK, DialogResult.OK, DialogResult.Cancel, DialogResult.Abort)
         Assert.Equal("Je hebt geen keuze gemaakt.", getoond(3))
         Assert.Equal(5, getoond.Count)
         Assert.Equal("Best a. Gelieve b. Gelieve c." & vbCr, Verhaal())
