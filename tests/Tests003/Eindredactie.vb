@@ -17,6 +17,23 @@ Public Class Eindredactie
         Return App.ActiveDocument.Comments.Cast(Of Word.Comment)().Select(Function(c) c.Scope.Text & "=" & c.Range.Text).ToList()
     End Function
 
+    ''' <summary>Clicks EindredactieButton with the rules read from a new folder that holds <paramref name="regels"/> as
+    ''' VerbeteringsInstellingen.xml (no file when Nothing); returns the dialogs shown.</summary>
+    Private Shared Function EindredactieMetRegels(regels As String, ParamArray antwoorden() As Object) As List(Of String)
+        Dim map = IO.Path.Combine(IO.Path.GetTempPath(), "velvoto003-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(map)
+        If regels IsNot Nothing Then IO.File.WriteAllText(IO.Path.Combine(map, "VerbeteringsInstellingen.xml"), regels)
+        Dim instellingen = Velvoto.MySettings.Default
+        Dim pad = instellingen.Verbeteringsinstellingenpad
+        Try
+            instellingen.Verbeteringsinstellingenpad = map
+            Return Klik("EindredactieButton", antwoorden)
+        Finally
+            instellingen.Verbeteringsinstellingenpad = pad
+            IO.Directory.Delete(map, True)
+        End Try
+    End Function
+
     <Fact>
     Public Sub EindredactieVerbetertDeTekstEnBewaartDeStatus()
         Openen(Artikel)
@@ -96,15 +113,7 @@ Public Class Eindredactie
     Public Sub ZonderInstellingenbestandGebeurenDeAndereStappenToch()
         Beantwoorden(Sub() AddIn())
         Openen("Om 9u30, … en verder.")
-        Dim instellingen = Velvoto.MySettings.Default
-        Dim pad = instellingen.Verbeteringsinstellingenpad
-        Dim getoond As List(Of String)
-        Try
-            instellingen.Verbeteringsinstellingenpad = IO.Path.GetTempPath()
-            getoond = Klik("EindredactieButton", DialogResult.OK, DialogResult.OK, DialogResult.No, DialogResult.OK)
-        Finally
-            instellingen.Verbeteringsinstellingenpad = pad
-        End Try
+        Dim getoond = EindredactieMetRegels(Nothing, DialogResult.OK, DialogResult.OK, DialogResult.No, DialogResult.OK)
         Assert.Equal(Velvoto.My.Resources.Resources.InstellingenAutomatischVervangenOntbrekenString, getoond(0))
         Assert.Equal("Om 9.30 uur, enz. en verder." & vbCr, Verhaal())
     End Sub
@@ -119,22 +128,11 @@ Public Class Eindredactie
     <Fact>
     Public Sub EenMislukteStapWordtGemeldEnInDeStatusGezet()
         Beantwoorden(Sub() AddIn())
-        Dim map = IO.Path.Combine(IO.Path.GetTempPath(), "velvoto003-" & Guid.NewGuid().ToString("N"))
-        IO.Directory.CreateDirectory(map)
-        IO.File.WriteAllText(IO.Path.Combine(map, "VerbeteringsInstellingen.xml"),
-            "<Vervangingen><ZonderMeer><WoordgrensVervanging><Zoekterm>ivm</Zoekterm><Vervangterm>in verband met</Vervangterm>" &
-            "<Begingrens>ja</Begingrens><Eindgrens>True</Eindgrens></WoordgrensVervanging></ZonderMeer></Vervangingen>")
         Openen("Om 9u30 ivm het kamp.")
-        Dim instellingen = Velvoto.MySettings.Default
-        Dim pad = instellingen.Verbeteringsinstellingenpad
-        Dim getoond As List(Of String)
-        Try
-            instellingen.Verbeteringsinstellingenpad = map
-            getoond = Klik("EindredactieButton", DialogResult.OK, DialogResult.OK, DialogResult.No, DialogResult.OK)
-        Finally
-            instellingen.Verbeteringsinstellingenpad = pad
-            IO.Directory.Delete(map, True)
-        End Try
+        Dim getoond = EindredactieMetRegels(
+            "<Vervangingen><ZonderMeer><WoordgrensVervanging><Zoekterm>ivm</Zoekterm><Vervangterm>in verband met</Vervangterm>" &
+            "<Begingrens>ja</Begingrens><Eindgrens>True</Eindgrens></WoordgrensVervanging></ZonderMeer></Vervangingen>",
+            DialogResult.OK, DialogResult.OK, DialogResult.No, DialogResult.OK)
         Assert.Equal(Velvoto.My.Resources.Resources.EindredactieFoutenString, getoond(0))
         Assert.Contains("Automatische vervangingen mislukt", Status())
         Assert.Contains(Velvoto.My.Resources.Resources.UurnotatieGeluktString, Status())
@@ -176,25 +174,15 @@ Public Class Eindredactie
     <Fact>
     Public Sub WoordgrensregelsVindenOokHoofdlettersEnStoppen()
         Beantwoorden(Sub() AddIn())
-        Dim map = IO.Path.Combine(IO.Path.GetTempPath(), "velvoto003-" & Guid.NewGuid().ToString("N"))
-        IO.Directory.CreateDirectory(map)
+        Openen("Een vzw. Vzw of niet. Middels de bus.")
         ' The replacement holds the term itself; no plain rule before it stops Find from wrapping.
-        IO.File.WriteAllText(IO.Path.Combine(map, "VerbeteringsInstellingen.xml"),
+        ' Dialogs: "middels" (its one option), the status, no feedback, the closing info.
+        EindredactieMetRegels(
             "<Vervangingen><ZonderMeer><WoordgrensVervanging><Zoekterm>vzw</Zoekterm><Vervangterm>vzw (vereniging zonder winstoogmerk)</Vervangterm>" &
             "<Begingrens>True</Begingrens><Eindgrens>True</Eindgrens></WoordgrensVervanging></ZonderMeer><MetOpties><WoordgrensVervanging>" &
             "<Zoekterm>middels</Zoekterm><Optie1>via</Optie1><Optie2/><Optie3/>" &
-            "<Begingrens>True</Begingrens><Eindgrens>True</Eindgrens></WoordgrensVervanging></MetOpties></Vervangingen>")
-        Openen("Een vzw. Vzw of niet. Middels de bus.")
-        Dim instellingen = Velvoto.MySettings.Default
-        Dim pad = instellingen.Verbeteringsinstellingenpad
-        Try
-            instellingen.Verbeteringsinstellingenpad = map
-            ' Dialogs: "middels" (its one option), the status, no feedback, the closing info.
-            Klik("EindredactieButton", DialogResult.OK, DialogResult.OK, DialogResult.No, DialogResult.OK)
-        Finally
-            instellingen.Verbeteringsinstellingenpad = pad
-            IO.Directory.Delete(map, True)
-        End Try
+            "<Begingrens>True</Begingrens><Eindgrens>True</Eindgrens></WoordgrensVervanging></MetOpties></Vervangingen>",
+            DialogResult.OK, DialogResult.OK, DialogResult.No, DialogResult.OK)
         Assert.Equal("Een vzw (vereniging zonder winstoogmerk). Vzw (vereniging zonder winstoogmerk) of niet. Via de bus." & vbCr, Verhaal())
     End Sub
 End Class
