@@ -231,14 +231,14 @@ Public Class Conversie
             End If
         Next
 
-        ' Zet deelwoord achteraan
+        ' Zet deelwoord vooraan
         For Each woord As String In woorden
             If Right(woord, 1) = "t" Or Right(woord, 1) = "d" Or _
                (Right(woord, 2) = "en" And _
                 (Left(woord, 2) = "ge" Or Left(woord, 3) = "ver" Or _
                  Left(woord, 2) = "be")) Then
 
-                zin = zin & " " & woord
+                zin = woord & " " & zin
             End If
         Next
 

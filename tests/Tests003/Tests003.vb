@@ -161,8 +161,8 @@ Public Class Zinsbouw
         Selecteren("zal gespeeld worden")
         Klik("WerkwoordgroepButton")
         ' No text after a second "en" or "van" is lost; only the article goes, not "de " at the end
-        ' of "tweede"; the participle goes last.
-        Assert.Equal("Neem peper en olie en zout mee." & vbCr & "Wat de kosten betreft, niets." & vbCr & "Gegevens van leden tweede verwerken." & vbCr & "Het zal worden gespeeld." & vbCr, Verhaal())
+        ' of "tweede".
+        Assert.Equal("Neem peper en olie en zout mee." & vbCr & "Wat de kosten betreft, niets." & vbCr & "Gegevens van leden tweede verwerken." & vbCr & "Het gespeeld zal worden." & vbCr, Verhaal())
     End Sub
 
     <Fact>
